@@ -1,0 +1,5 @@
+Partial Class ManualniRacun
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PFRDateFormatLabel As Label
+End Class

@@ -1,0 +1,52 @@
+Partial Class ManualniRacun
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents AccountNumLabel As Label
+    Friend WithEvents TxtBrRac As TextBox
+    Friend WithEvents CashierNameLabel As Label
+    Friend WithEvents TxtNazivRadnika As TextBox
+    Friend WithEvents CashierNumLabel As Label
+    Friend WithEvents TxtBrKasa As TextBox
+    Friend WithEvents BuyerIdLabel As Label
+    Friend WithEvents TxtKupacId As TextBox
+    Friend WithEvents CBIdSifra As ComboBox
+    Friend WithEvents CBIdDoc As ComboBox
+    Friend WithEvents BuyerOptFieldLabel As Label
+    Friend WithEvents TxtKupacDoc As TextBox
+    Friend WithEvents GroupKupac As GroupBox
+    Friend WithEvents GroupInvType As GroupBox
+    Friend WithEvents RBAvans As RadioButton
+    Friend WithEvents RBKopija As RadioButton
+    Friend WithEvents RBObuka As RadioButton
+    Friend WithEvents RBPred As RadioButton
+    Friend WithEvents RBPromet As RadioButton
+    Friend WithEvents GroupItem As GroupBox
+    Friend WithEvents DataArtikla As DataGridView
+    Friend WithEvents TxtJcena As TextBox
+    Friend WithEvents UnitPriceLabel As Label
+    Friend WithEvents TxtNaziv As TextBox
+    Friend WithEvents ArticleNameLabel As Label
+    Friend WithEvents TxtBarkod As TextBox
+    Friend WithEvents BarCodeLabel As Label
+    Friend WithEvents BtnDelArt As Button
+    Friend WithEvents BtnAddArt As Button
+    Friend WithEvents TxtLabels As TextBox
+    Friend WithEvents TaxTypesLabel As Label
+    Friend WithEvents Txtkol As TextBox
+    Friend WithEvents QuantityLabel As Label
+    Friend WithEvents GroupNaplata As GroupBox
+    Friend WithEvents CheckGotovina As CheckBox
+    Friend WithEvents TxtGotovina As TextBox
+    Friend WithEvents CheckDrugi As CheckBox
+    Friend WithEvents CheckInstant As CheckBox
+    Friend WithEvents CheckCek As CheckBox
+    Friend WithEvents CheckKartica As CheckBox
+    Friend WithEvents CheckVoucer As CheckBox
+    Friend WithEvents CheckVirman As CheckBox
+    Friend WithEvents TxtDrugi As TextBox
+    Friend WithEvents TxtInstant As TextBox
+    Friend WithEvents TxtCek As TextBox
+    Friend WithEvents TxtKartica As TextBox
+    Friend WithEvents TxtVoucer As TextBox
+    Friend WithEvents TxtVirman As TextBox
+End Class

@@ -84,7 +84,6 @@ Partial Class ArtMod
         Me.BtnSave.AutoSize = True
         Me.BtnSave.BackColor = System.Drawing.Color.Black
         Me.BtnSave.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.BtnSave.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.BtnSave.FlatAppearance.BorderColor = System.Drawing.Color.DarkOliveGreen
         Me.BtnSave.FlatAppearance.BorderSize = 2
         Me.BtnSave.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DimGray

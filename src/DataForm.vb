@@ -21,7 +21,7 @@ Public Class DataForm
             ScreenSetup.Initialize(Me, 0.75D, 0.75D)
         End If
 
-        DataGridView.Columns(3).DefaultCellStyle.Format = "dd/MM/yyyy hh:mm:ss"
+        DataGridView.Columns(3).DefaultCellStyle.Format = "dd/MM/yyyy HH:mm:ss"
 
     End Sub
 
@@ -198,7 +198,7 @@ Public Class DataForm
         End If
 
         If Not IsDBNull(RacuniBindingSource.Current(7)) Then
-            frm.h = RacuniBindingSource.Current(7)
+            frm.g = RacuniBindingSource.Current(7)
 
         End If
 

@@ -489,8 +489,8 @@ Public Class IzvestajChoice
                 ' Each row holds the sent receipt and the fiscal response as JSON, and both are
                 ' needed. Items and payments come from the receipt, while tax items and the
                 ' invoice number come from the response.
-                Izv.Rac = JsonConvert.DeserializeObject(Of RacunModel)(SQL.DBDT(I).Item("SEND").ToString)
-                Izv.Odg = JsonConvert.DeserializeObject(Of OdgovorModel)(SQL.DBDT(I).Item("RESPOND").ToString)
+                Izv.Rac = JsonConvert.DeserializeObject(Of RacunModel)(SQL.DBDT.Rows(I).Item("SEND").ToString)
+                Izv.Odg = JsonConvert.DeserializeObject(Of OdgovorModel)(SQL.DBDT.Rows(I).Item("RESPOND").ToString)
                 IzvList.Add(Izv)
             Next
 

@@ -22,6 +22,14 @@ Partial Class ManualniRacun
         Me.BuyerOptFieldLabel = New System.Windows.Forms.Label()
         Me.TxtKupacDoc = New System.Windows.Forms.TextBox()
         Me.GroupKupac = New System.Windows.Forms.GroupBox()
+        Me.LabelClient = New System.Windows.Forms.Label()
+        Me.ClientTextBox = New System.Windows.Forms.TextBox()
+        Me.BtnClient = New System.Windows.Forms.Button()
+        Me.BtnModifyArt = New System.Windows.Forms.Button()
+        Me.SavePictureBox = New System.Windows.Forms.PictureBox()
+        Me.LoadPictureBox = New System.Windows.Forms.PictureBox()
+        Me.PFRGroupBox = New System.Windows.Forms.GroupBox()
+        Me.ArticleGroupBox = New System.Windows.Forms.GroupBox()
         Me.GroupInvType = New System.Windows.Forms.GroupBox()
         Me.AvanceDateLabel = New System.Windows.Forms.Label()
         Me.TxtDatAvans = New System.Windows.Forms.TextBox()
@@ -259,14 +267,75 @@ Partial Class ManualniRacun
         Me.GroupKupac.Controls.Add(Me.TxtKupacId)
         Me.GroupKupac.Controls.Add(Me.BuyerIdLabel)
         Me.GroupKupac.Controls.Add(Me.BuyerOptFieldLabel)
+        Me.GroupKupac.Controls.Add(Me.LabelClient)
+        Me.GroupKupac.Controls.Add(Me.ClientTextBox)
+        Me.GroupKupac.Controls.Add(Me.BtnClient)
         Me.GroupKupac.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.GroupKupac.ForeColor = System.Drawing.Color.White
         Me.GroupKupac.Location = New System.Drawing.Point(12, 45)
         Me.GroupKupac.Name = "GroupKupac"
-        Me.GroupKupac.Size = New System.Drawing.Size(690, 85)
+        Me.GroupKupac.Size = New System.Drawing.Size(690, 112)
         Me.GroupKupac.TabIndex = 5
         Me.GroupKupac.TabStop = False
         Me.GroupKupac.Text = "Identifikacija kupca"
+        '
+        'LabelClient
+        '
+        Me.LabelClient.AutoSize = True
+        Me.LabelClient.Location = New System.Drawing.Point(5, 84)
+        Me.LabelClient.Name = "LabelClient"
+        Me.LabelClient.Size = New System.Drawing.Size(50, 16)
+        Me.LabelClient.Text = "Klijent"
+        '
+        'ClientTextBox
+        '
+        Me.ClientTextBox.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.ClientTextBox.ForeColor = System.Drawing.Color.Black
+        Me.ClientTextBox.Location = New System.Drawing.Point(117, 81)
+        Me.ClientTextBox.Name = "ClientTextBox"
+        Me.ClientTextBox.ReadOnly = True
+        Me.ClientTextBox.Size = New System.Drawing.Size(387, 22)
+        Me.ClientTextBox.TabStop = False
+        '
+        'BtnClient
+        '
+        Me.BtnClient.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.BtnClient.FlatAppearance.BorderColor = System.Drawing.Color.Goldenrod
+        Me.BtnClient.FlatAppearance.BorderSize = 2
+        Me.BtnClient.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.BtnClient.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold)
+        Me.BtnClient.Location = New System.Drawing.Point(510, 78)
+        Me.BtnClient.Name = "BtnClient"
+        Me.BtnClient.Size = New System.Drawing.Size(175, 28)
+        Me.BtnClient.Text = "Klijent"
+        Me.BtnClient.UseVisualStyleBackColor = False
+        '
+        'PFRGroupBox
+        '
+        Me.PFRGroupBox.ForeColor = System.Drawing.Color.White
+        Me.PFRGroupBox.Location = New System.Drawing.Point(4, 158)
+        Me.PFRGroupBox.Name = "PFRGroupBox"
+        Me.PFRGroupBox.Size = New System.Drawing.Size(562, 45)
+        Me.PFRGroupBox.TabStop = False
+        Me.PFRGroupBox.Text = "PFR podaci"
+        '
+        'SavePictureBox
+        '
+        Me.SavePictureBox.BackColor = System.Drawing.Color.DimGray
+        Me.SavePictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.SavePictureBox.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.SavePictureBox.Location = New System.Drawing.Point(585, 8)
+        Me.SavePictureBox.Name = "SavePictureBox"
+        Me.SavePictureBox.Size = New System.Drawing.Size(30, 30)
+        '
+        'LoadPictureBox
+        '
+        Me.LoadPictureBox.BackColor = System.Drawing.Color.DimGray
+        Me.LoadPictureBox.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.LoadPictureBox.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.LoadPictureBox.Location = New System.Drawing.Point(625, 8)
+        Me.LoadPictureBox.Name = "LoadPictureBox"
+        Me.LoadPictureBox.Size = New System.Drawing.Size(30, 30)
         '
         'GroupInvType
         '
@@ -413,7 +482,7 @@ Partial Class ManualniRacun
         'PFRInvoiceNumLabel
         '
         Me.PFRInvoiceNumLabel.AutoSize = True
-        Me.PFRInvoiceNumLabel.Location = New System.Drawing.Point(8, 165)
+        Me.PFRInvoiceNumLabel.Location = New System.Drawing.Point(8, 177)
         Me.PFRInvoiceNumLabel.Name = "PFRInvoiceNumLabel"
         Me.PFRInvoiceNumLabel.Size = New System.Drawing.Size(106, 16)
         Me.PFRInvoiceNumLabel.TabIndex = 0
@@ -424,7 +493,7 @@ Partial Class ManualniRacun
         Me.TxtRefDocBr.BackColor = System.Drawing.Color.White
         Me.TxtRefDocBr.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.TxtRefDocBr.ForeColor = System.Drawing.Color.Black
-        Me.TxtRefDocBr.Location = New System.Drawing.Point(120, 163)
+        Me.TxtRefDocBr.Location = New System.Drawing.Point(120, 175)
         Me.TxtRefDocBr.MaxLength = 26
         Me.TxtRefDocBr.Name = "TxtRefDocBr"
         Me.TxtRefDocBr.Size = New System.Drawing.Size(190, 22)
@@ -435,7 +504,7 @@ Partial Class ManualniRacun
         'PFRDateLabel
         '
         Me.PFRDateLabel.AutoSize = True
-        Me.PFRDateLabel.Location = New System.Drawing.Point(320, 165)
+        Me.PFRDateLabel.Location = New System.Drawing.Point(320, 177)
         Me.PFRDateLabel.Name = "PFRDateLabel"
         Me.PFRDateLabel.Size = New System.Drawing.Size(76, 16)
         Me.PFRDateLabel.TabIndex = 0
@@ -446,7 +515,7 @@ Partial Class ManualniRacun
         Me.PFRDateFormatLabel.AutoSize = True
         Me.PFRDateFormatLabel.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.PFRDateFormatLabel.ForeColor = System.Drawing.Color.LightGoldenrodYellow
-        Me.PFRDateFormatLabel.Location = New System.Drawing.Point(402, 188)
+        Me.PFRDateFormatLabel.Location = New System.Drawing.Point(402, 200)
         Me.PFRDateFormatLabel.Name = "PFRDateFormatLabel"
         Me.PFRDateFormatLabel.Size = New System.Drawing.Size(116, 14)
         Me.PFRDateFormatLabel.TabIndex = 0
@@ -479,6 +548,8 @@ Partial Class ManualniRacun
         Me.GroupItem.Controls.Add(Me.ArticleNameLabel)
         Me.GroupItem.Controls.Add(Me.TxtBarkod)
         Me.GroupItem.Controls.Add(Me.BarCodeLabel)
+        Me.GroupItem.Controls.Add(Me.BtnModifyArt)
+        Me.GroupItem.Controls.Add(Me.ArticleGroupBox)
         Me.GroupItem.ForeColor = System.Drawing.Color.White
         Me.GroupItem.Location = New System.Drawing.Point(12, 205)
         Me.GroupItem.Name = "GroupItem"
@@ -486,6 +557,29 @@ Partial Class ManualniRacun
         Me.GroupItem.TabIndex = 25
         Me.GroupItem.TabStop = False
         Me.GroupItem.Text = "Lista artikala pripremljenih za fiskalizaciju"
+        '
+        'ArticleGroupBox
+        '
+        Me.ArticleGroupBox.ForeColor = System.Drawing.Color.White
+        Me.ArticleGroupBox.Location = New System.Drawing.Point(577, 10)
+        Me.ArticleGroupBox.Name = "ArticleGroupBox"
+        Me.ArticleGroupBox.Size = New System.Drawing.Size(371, 232)
+        Me.ArticleGroupBox.TabStop = False
+        Me.ArticleGroupBox.Text = "Artikal"
+        '
+        'BtnModifyArt
+        '
+        Me.BtnModifyArt.BackColor = System.Drawing.Color.Black
+        Me.BtnModifyArt.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.BtnModifyArt.FlatAppearance.BorderColor = System.Drawing.Color.Goldenrod
+        Me.BtnModifyArt.FlatAppearance.BorderSize = 2
+        Me.BtnModifyArt.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.BtnModifyArt.Font = New System.Drawing.Font("Arial", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
+        Me.BtnModifyArt.Location = New System.Drawing.Point(121, 225)
+        Me.BtnModifyArt.Name = "BtnModifyArt"
+        Me.BtnModifyArt.Size = New System.Drawing.Size(142, 33)
+        Me.BtnModifyArt.Text = "Modifikuj listu"
+        Me.BtnModifyArt.UseVisualStyleBackColor = False
         '
         'BtnDodajOzn
         '
@@ -496,7 +590,7 @@ Partial Class ManualniRacun
         Me.BtnDodajOzn.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DimGray
         Me.BtnDodajOzn.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.BtnDodajOzn.Font = New System.Drawing.Font("Arial", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.BtnDodajOzn.Location = New System.Drawing.Point(875, 190)
+        Me.BtnDodajOzn.Location = New System.Drawing.Point(875, 202)
         Me.BtnDodajOzn.Name = "BtnDodajOzn"
         Me.BtnDodajOzn.Size = New System.Drawing.Size(28, 28)
         Me.BtnDodajOzn.TabIndex = 34
@@ -513,7 +607,7 @@ Partial Class ManualniRacun
         Me.BtnBrisiOzn.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DimGray
         Me.BtnBrisiOzn.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.BtnBrisiOzn.Font = New System.Drawing.Font("Arial", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.BtnBrisiOzn.Location = New System.Drawing.Point(915, 190)
+        Me.BtnBrisiOzn.Location = New System.Drawing.Point(915, 202)
         Me.BtnBrisiOzn.Name = "BtnBrisiOzn"
         Me.BtnBrisiOzn.Size = New System.Drawing.Size(28, 28)
         Me.BtnBrisiOzn.TabIndex = 35
@@ -527,7 +621,7 @@ Partial Class ManualniRacun
         Me.TxtJmere.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.TxtJmere.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtJmere.ForeColor = System.Drawing.Color.Black
-        Me.TxtJmere.Location = New System.Drawing.Point(798, 140)
+        Me.TxtJmere.Location = New System.Drawing.Point(798, 152)
         Me.TxtJmere.MaxLength = 5
         Me.TxtJmere.Name = "TxtJmere"
         Me.TxtJmere.Size = New System.Drawing.Size(71, 26)
@@ -559,7 +653,7 @@ Partial Class ManualniRacun
         Me.ListLabels.ForeColor = System.Drawing.Color.White
         Me.ListLabels.FormattingEnabled = True
         Me.ListLabels.ItemHeight = 16
-        Me.ListLabels.Location = New System.Drawing.Point(875, 65)
+        Me.ListLabels.Location = New System.Drawing.Point(875, 77)
         Me.ListLabels.Name = "ListLabels"
         Me.ListLabels.Size = New System.Drawing.Size(70, 114)
         Me.ListLabels.TabIndex = 33
@@ -673,7 +767,7 @@ Partial Class ManualniRacun
         Me.TxtLabels.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.TxtLabels.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtLabels.ForeColor = System.Drawing.Color.Black
-        Me.TxtLabels.Location = New System.Drawing.Point(826, 190)
+        Me.TxtLabels.Location = New System.Drawing.Point(826, 202)
         Me.TxtLabels.MaxLength = 30
         Me.TxtLabels.Name = "TxtLabels"
         Me.TxtLabels.ReadOnly = True
@@ -686,7 +780,7 @@ Partial Class ManualniRacun
         '
         Me.TaxLabel.AutoSize = True
         Me.TaxLabel.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TaxLabel.Location = New System.Drawing.Point(737, 170)
+        Me.TaxLabel.Location = New System.Drawing.Point(737, 182)
         Me.TaxLabel.Name = "TaxLabel"
         Me.TaxLabel.Size = New System.Drawing.Size(138, 19)
         Me.TaxLabel.TabIndex = 0
@@ -697,7 +791,7 @@ Partial Class ManualniRacun
         '
         Me.TaxTypesLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.TaxTypesLabel.Font = New System.Drawing.Font("Arial", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
-        Me.TaxTypesLabel.Location = New System.Drawing.Point(872, 17)
+        Me.TaxTypesLabel.Location = New System.Drawing.Point(872, 29)
         Me.TaxTypesLabel.Margin = New System.Windows.Forms.Padding(0)
         Me.TaxTypesLabel.Name = "TaxTypesLabel"
         Me.TaxTypesLabel.Size = New System.Drawing.Size(75, 43)
@@ -711,7 +805,7 @@ Partial Class ManualniRacun
         Me.Txtkol.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Txtkol.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Txtkol.ForeColor = System.Drawing.Color.Black
-        Me.Txtkol.Location = New System.Drawing.Point(582, 190)
+        Me.Txtkol.Location = New System.Drawing.Point(582, 202)
         Me.Txtkol.MaxLength = 30
         Me.Txtkol.Name = "Txtkol"
         Me.Txtkol.Size = New System.Drawing.Size(88, 26)
@@ -722,7 +816,7 @@ Partial Class ManualniRacun
         '
         Me.QuantityLabel.AutoSize = True
         Me.QuantityLabel.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.QuantityLabel.Location = New System.Drawing.Point(580, 170)
+        Me.QuantityLabel.Location = New System.Drawing.Point(580, 182)
         Me.QuantityLabel.Name = "QuantityLabel"
         Me.QuantityLabel.Size = New System.Drawing.Size(77, 19)
         Me.QuantityLabel.TabIndex = 0
@@ -734,7 +828,7 @@ Partial Class ManualniRacun
         Me.TxtJcena.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.TxtJcena.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtJcena.ForeColor = System.Drawing.Color.Black
-        Me.TxtJcena.Location = New System.Drawing.Point(581, 140)
+        Me.TxtJcena.Location = New System.Drawing.Point(581, 152)
         Me.TxtJcena.MaxLength = 30
         Me.TxtJcena.Name = "TxtJcena"
         Me.TxtJcena.Size = New System.Drawing.Size(95, 26)
@@ -744,7 +838,7 @@ Partial Class ManualniRacun
         'UnitNameLabel
         '
         Me.UnitNameLabel.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.UnitNameLabel.Location = New System.Drawing.Point(719, 120)
+        Me.UnitNameLabel.Location = New System.Drawing.Point(719, 132)
         Me.UnitNameLabel.Name = "UnitNameLabel"
         Me.UnitNameLabel.Size = New System.Drawing.Size(157, 19)
         Me.UnitNameLabel.TabIndex = 0
@@ -755,7 +849,7 @@ Partial Class ManualniRacun
         '
         Me.UnitPriceLabel.AutoSize = True
         Me.UnitPriceLabel.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.UnitPriceLabel.Location = New System.Drawing.Point(580, 120)
+        Me.UnitPriceLabel.Location = New System.Drawing.Point(580, 132)
         Me.UnitPriceLabel.Name = "UnitPriceLabel"
         Me.UnitPriceLabel.Size = New System.Drawing.Size(130, 19)
         Me.UnitPriceLabel.TabIndex = 0
@@ -767,7 +861,7 @@ Partial Class ManualniRacun
         Me.TxtNaziv.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.TxtNaziv.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtNaziv.ForeColor = System.Drawing.Color.Black
-        Me.TxtNaziv.Location = New System.Drawing.Point(580, 90)
+        Me.TxtNaziv.Location = New System.Drawing.Point(580, 102)
         Me.TxtNaziv.MaxLength = 30
         Me.TxtNaziv.Name = "TxtNaziv"
         Me.TxtNaziv.Size = New System.Drawing.Size(290, 26)
@@ -778,7 +872,7 @@ Partial Class ManualniRacun
         '
         Me.ArticleNameLabel.AutoSize = True
         Me.ArticleNameLabel.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ArticleNameLabel.Location = New System.Drawing.Point(580, 70)
+        Me.ArticleNameLabel.Location = New System.Drawing.Point(580, 82)
         Me.ArticleNameLabel.Name = "ArticleNameLabel"
         Me.ArticleNameLabel.Size = New System.Drawing.Size(108, 19)
         Me.ArticleNameLabel.TabIndex = 0
@@ -790,7 +884,7 @@ Partial Class ManualniRacun
         Me.TxtBarkod.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.TxtBarkod.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtBarkod.ForeColor = System.Drawing.Color.Black
-        Me.TxtBarkod.Location = New System.Drawing.Point(580, 40)
+        Me.TxtBarkod.Location = New System.Drawing.Point(580, 52)
         Me.TxtBarkod.MaxLength = 18
         Me.TxtBarkod.Name = "TxtBarkod"
         Me.TxtBarkod.Size = New System.Drawing.Size(289, 26)
@@ -801,7 +895,7 @@ Partial Class ManualniRacun
         '
         Me.BarCodeLabel.AutoSize = True
         Me.BarCodeLabel.Font = New System.Drawing.Font("Arial", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.BarCodeLabel.Location = New System.Drawing.Point(580, 20)
+        Me.BarCodeLabel.Location = New System.Drawing.Point(580, 32)
         Me.BarCodeLabel.Name = "BarCodeLabel"
         Me.BarCodeLabel.Size = New System.Drawing.Size(76, 19)
         Me.BarCodeLabel.TabIndex = 0
@@ -1413,7 +1507,7 @@ Partial Class ManualniRacun
         Me.DateTimePickerRefDocDt.CalendarTrailingForeColor = System.Drawing.Color.DimGray
         Me.DateTimePickerRefDocDt.CustomFormat = "dd/MM/yyyy HH:mm:ss"
         Me.DateTimePickerRefDocDt.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DateTimePickerRefDocDt.Location = New System.Drawing.Point(399, 163)
+        Me.DateTimePickerRefDocDt.Location = New System.Drawing.Point(399, 175)
         Me.DateTimePickerRefDocDt.MinDate = New Date(1980, 1, 1, 0, 0, 0, 0)
         Me.DateTimePickerRefDocDt.Name = "DateTimePickerRefDocDt"
         Me.DateTimePickerRefDocDt.Size = New System.Drawing.Size(160, 22)
@@ -1468,6 +1562,9 @@ Partial Class ManualniRacun
         Me.Controls.Add(Me.PFRDateLabel)
         Me.Controls.Add(Me.PFRInvoiceNumLabel)
         Me.Controls.Add(Me.AccountNumLabel)
+        Me.Controls.Add(Me.SavePictureBox)
+        Me.Controls.Add(Me.LoadPictureBox)
+        Me.Controls.Add(Me.PFRGroupBox)
         Me.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ForeColor = System.Drawing.Color.White
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle

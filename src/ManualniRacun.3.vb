@@ -376,13 +376,13 @@ Partial Public Class ManualniRacun
         End If
     End Sub
 
-    Private Sub TxtRefDocBr_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub TxtRefDocBr_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtRefDocBr.KeyPress
         If Asc(e.KeyChar) = 13 Then
             DateTimePickerRefDocDt.Focus()
         End If
     End Sub
 
-    Private Sub DateTimePickerRefDocDt_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub DateTimePickerRefDocDt_KeyPress(sender As Object, e As KeyPressEventArgs) Handles DateTimePickerRefDocDt.KeyPress
         If Asc(e.KeyChar) = 13 Then
             SetFocus()
         End If

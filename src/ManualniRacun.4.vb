@@ -197,7 +197,7 @@ Partial Public Class ManualniRacun
         TxtKupacId.BackColor = Color.White
     End Sub
 
-    Private Sub TxtRefDocBr_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtRefDocBr_TextChanged(sender As Object, e As EventArgs) Handles TxtRefDocBr.TextChanged
 
         TxtRefDocBr.BackColor = Color.White
 
@@ -349,7 +349,7 @@ Partial Public Class ManualniRacun
         End If
     End Function
 
-    Private Sub BtnModifyArt_Click(sender As Object, e As EventArgs)
+    Private Sub BtnModifyArt_Click(sender As Object, e As EventArgs) Handles BtnModifyArt.Click
 
         If Not CheckDataArticleTable() Then Return
 
@@ -408,7 +408,7 @@ Partial Public Class ManualniRacun
         CalcTotal()
     End Sub
 
-    Private Sub BtnClient_Click(sender As Object, e As EventArgs)
+    Private Sub BtnClient_Click(sender As Object, e As EventArgs) Handles BtnClient.Click
 
         Dim frm As ClientsShow = New ClientsShow
         frm.FromMan = True
@@ -436,7 +436,7 @@ Partial Public Class ManualniRacun
     ''' <summary>
     ''' The shared client is cleared before closing, so it is not left set for the main form.
     ''' </summary>
-    Private Sub BtnExit_Click(sender As Object, e As EventArgs)
+    Private Sub BtnExit_Click(sender As Object, e As EventArgs) Handles BtnExit.Click
 
         Main.CurrentClient.ClearData()
 
@@ -495,7 +495,7 @@ Partial Public Class ManualniRacun
         Main.CurrentClient.ClearData()
     End Sub
 
-    Private Sub BtnReset_Click(sender As Object, e As EventArgs)
+    Private Sub BtnReset_Click(sender As Object, e As EventArgs) Handles BtnReset.Click
 
         Dim Result As Integer = TransMessageBox.Show("Da li želite da ispraznite sva polja obrasca?", "Reset", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If Result = DialogResult.Yes Then
@@ -503,7 +503,7 @@ Partial Public Class ManualniRacun
         End If
     End Sub
 
-    Private Sub BtnReprint_Click(sender As Object, e As EventArgs)
+    Private Sub BtnReprint_Click(sender As Object, e As EventArgs) Handles BtnReprint.Click
 
         Reprint()
     End Sub

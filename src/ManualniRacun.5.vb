@@ -302,7 +302,7 @@ Partial Public Class ManualniRacun
     End Function
 
 
-    Private Sub BtnNaplati_Click(sender As Object, e As EventArgs)
+    Private Sub BtnNaplati_Click(sender As Object, e As EventArgs) Handles BtnNaplati.Click
 
         ' A receipt paid partly from an advance may not show change.
         If CheckAvans.Checked And CashBackValueLabel.Visible Then
@@ -347,7 +347,7 @@ Partial Public Class ManualniRacun
     End Sub
 
 
-    Private Sub CheckAvans_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckAvans_CheckedChanged(sender As Object, e As EventArgs) Handles CheckAvans.CheckedChanged
         If CheckAvans.Checked = True Then
             TxtAvans.ReadOnly = False
             TxtAvans.BackColor = Color.White
@@ -361,13 +361,13 @@ Partial Public Class ManualniRacun
         DatePickerAvailablity()
     End Sub
 
-    Private Sub TxtAvans_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtAvans_TextChanged(sender As Object, e As EventArgs) Handles TxtAvans.TextChanged
         TxtAvans.BackColor = Color.White
         IsValidSum()
 
     End Sub
 
-    Private Sub BtnArtikli_Click(sender As Object, e As EventArgs)
+    Private Sub BtnArtikli_Click(sender As Object, e As EventArgs) Handles BtnArtikli.Click
         Dim f As New SifarShow
         f.Par = Me
         f.Tarifs = LabelHelper
@@ -424,15 +424,15 @@ Partial Public Class ManualniRacun
 
     End Sub
 
-    Private Sub BtnBrisiOzn_Click(sender As Object, e As EventArgs)
+    Private Sub BtnBrisiOzn_Click(sender As Object, e As EventArgs) Handles BtnBrisiOzn.Click
         TxtLabels.Clear()
     End Sub
 
-    Private Sub BtnDodajOzn_Click(sender As Object, e As EventArgs)
+    Private Sub BtnDodajOzn_Click(sender As Object, e As EventArgs) Handles BtnDodajOzn.Click
         AddTaxLabel()
     End Sub
 
-    Private Sub ListLabels_MouseDoubleClick(sender As Object, e As MouseEventArgs)
+    Private Sub ListLabels_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles ListLabels.MouseDoubleClick
         ' A double-click replaces the labels, while the button appends to them.
         TxtLabels.Text = ""
         AddTaxLabel()
@@ -479,7 +479,7 @@ Partial Public Class ManualniRacun
         CheckDrugi.Checked = False
     End Sub
 
-    Private Sub BtnAddGot_Click(sender As Object, e As EventArgs)
+    Private Sub BtnAddGot_Click(sender As Object, e As EventArgs) Handles BtnAddGot.Click
         ' Each quick-pay button clears every other method, so the whole total goes to one method.
         ClearUplataBox()
         CheckGotovina.Checked = True
@@ -487,59 +487,59 @@ Partial Public Class ManualniRacun
         TxtGotovina.Focus()
     End Sub
 
-    Private Sub BtnAddVir_Click(sender As Object, e As EventArgs)
+    Private Sub BtnAddVir_Click(sender As Object, e As EventArgs) Handles BtnAddVir.Click
         ClearUplataBox()
         CheckVirman.Checked = True
         TxtVirman.Text = TxtUkupNapl.Text
         BtnNaplati.Focus()
     End Sub
 
-    Private Sub BtnAddVou_Click(sender As Object, e As EventArgs)
+    Private Sub BtnAddVou_Click(sender As Object, e As EventArgs) Handles BtnAddVou.Click
         ClearUplataBox()
         CheckVoucer.Checked = True
         TxtVoucer.Text = TxtUkupNapl.Text
         BtnNaplati.Focus()
     End Sub
 
-    Private Sub BtnAddDrugi_Click(sender As Object, e As EventArgs)
+    Private Sub BtnAddDrugi_Click(sender As Object, e As EventArgs) Handles BtnAddDrugi.Click
         ClearUplataBox()
         CheckDrugi.Checked = True
         TxtDrugi.Text = TxtUkupNapl.Text
         BtnNaplati.Focus()
     End Sub
 
-    Private Sub BtnAddKart_Click(sender As Object, e As EventArgs)
+    Private Sub BtnAddKart_Click(sender As Object, e As EventArgs) Handles BtnAddKart.Click
         ClearUplataBox()
         CheckKartica.Checked = True
         TxtKartica.Text = TxtUkupNapl.Text
         BtnNaplati.Focus()
     End Sub
 
-    Private Sub BtnAddCek_Click(sender As Object, e As EventArgs)
+    Private Sub BtnAddCek_Click(sender As Object, e As EventArgs) Handles BtnAddCek.Click
         ClearUplataBox()
         CheckCek.Checked = True
         TxtCek.Text = TxtUkupNapl.Text
         BtnNaplati.Focus()
     End Sub
 
-    Private Sub BtnAddInst_Click(sender As Object, e As EventArgs)
+    Private Sub BtnAddInst_Click(sender As Object, e As EventArgs) Handles BtnAddInst.Click
         ClearUplataBox()
         CheckInstant.Checked = True
         TxtInstant.Text = TxtUkupNapl.Text
         BtnNaplati.Focus()
     End Sub
 
-    Private Sub TxtJmere_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtJmere_TextChanged(sender As Object, e As EventArgs) Handles TxtJmere.TextChanged
         TxtJmere.BackColor = Color.Snow
     End Sub
 
-    Private Sub TxtDatAvans_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtDatAvans_TextChanged(sender As Object, e As EventArgs) Handles TxtDatAvans.TextChanged
         TxtDatAvans.BackColor = Color.Snow
     End Sub
 
     'VRACANJE NA REFUNDACIJU
 
-    Private Sub BtnRacuni_Click(sender As Object, e As EventArgs)
+    Private Sub BtnRacuni_Click(sender As Object, e As EventArgs) Handles BtnRacuni.Click
 
         Dim frmData As New DataForm
         frmData.AllowTransfer = True
@@ -745,12 +745,12 @@ Partial Public Class ManualniRacun
 
     End Sub
 
-    Private Sub RBProdaja_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RBProdaja_CheckedChanged(sender As Object, e As EventArgs) Handles RBProdaja.CheckedChanged
         DatePickerAvailablity()
         If RBProdaja.Checked Then IsValidSum()
     End Sub
 
-    Private Sub RBRefund_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RBRefund_CheckedChanged(sender As Object, e As EventArgs) Handles RBRefund.CheckedChanged
         DatePickerAvailablity()
         ' Change is only shown for a sale, so it is hidden when switching to refund.
         HideCashBack() 'ako je cashback prikazan sakrij kada se promeni iz prodaje u refund

@@ -55,11 +55,11 @@ Partial Public Class ManualniRacun
     End Sub
 #End Region
 #Region "ClientExistingDataCause"
-    Private Sub ClientTextBox_Enter(sender As Object, e As EventArgs)
+    Private Sub ClientTextBox_Enter(sender As Object, e As EventArgs) Handles ClientTextBox.Enter
         ClearClient()
     End Sub
 
-    Private Sub ClientTextBox_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub ClientTextBox_MouseUp(sender As Object, e As MouseEventArgs) Handles ClientTextBox.MouseUp
         ClearClient()
     End Sub
 
@@ -93,7 +93,7 @@ Partial Public Class ManualniRacun
     End Sub
 
 #Region "SAVE/LOAD"
-    Private Sub SavePictureBox_Click(sender As Object, e As EventArgs)
+    Private Sub SavePictureBox_Click(sender As Object, e As EventArgs) Handles SavePictureBox.Click
         Dim user As DialogResult = MessageBox.Show(TextConversion.Translate("Da li želite snimiti neizdati račun za kasniju upotrebu?", Nothing), TextConversion.Translate("Opcija snimanja", Nothing), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If user <> DialogResult.Yes Then Exit Sub
 
@@ -120,7 +120,7 @@ Partial Public Class ManualniRacun
 
     End Sub
 
-    Private Sub LoadPictureBox_Click(sender As Object, e As EventArgs)
+    Private Sub LoadPictureBox_Click(sender As Object, e As EventArgs) Handles LoadPictureBox.Click
         Dim user As DialogResult = MessageBox.Show(TextConversion.Translate("Da li želite učitati ranije snimljeni račun?" & vbCrLf & vbCrLf & "PAŽNJA! Učitavanje će prepisati trenutno ispunjene podatke!", Nothing), TextConversion.Translate("Učitavanje ranijeg računa", Nothing), MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If user <> DialogResult.Yes Then Exit Sub
 

@@ -7,7 +7,6 @@ Imports Newtonsoft.Json
 Imports System.Net.Http
 Imports PdfiumViewer
 
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class ManualniRacun
     Inherits System.Windows.Forms.Form
 

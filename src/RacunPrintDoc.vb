@@ -156,7 +156,7 @@ Public Class RacunPrintDoc
                     e.Graphics.DrawString(concat1, _f1, Brushes.Black, _leftMargin, line)
                     e.Graphics.DrawString(curItem.unitPrice.ToString("n"), _f1, Brushes.Black, _centerMargin, line, _center)
                     e.Graphics.DrawString(curItem.quantity.ToString("n"), _f1, Brushes.Black, _kolMargin, line, _center)
-                    e.Graphics.DrawString(curItem.totalAmount.ToString("n"), _f1, Brushes.Black, _rightMargin, line, _right)
+                    e.Graphics.DrawString(If(_isRefund, "-", "") & curItem.totalAmount.ToString("n"), _f1, Brushes.Black, _rightMargin, line, _right)
                 Else
                     Dim rect = New RectangleF(_leftMargin, line, itemWidth, 1000)
                     e.Graphics.DrawString(concat1, _f1, Brushes.Black, rect)
@@ -164,7 +164,7 @@ Public Class RacunPrintDoc
                     line = line + CInt(size.Height)
                     e.Graphics.DrawString(curItem.unitPrice.ToString("n"), _f1, Brushes.Black, _centerMargin, line, _center)
                     e.Graphics.DrawString(curItem.quantity.ToString("n"), _f1, Brushes.Black, _kolMargin, line, _center)
-                    e.Graphics.DrawString(curItem.totalAmount.ToString("n"), _f1, Brushes.Black, _rightMargin, line, _right)
+                    e.Graphics.DrawString(If(_isRefund, "-", "") & curItem.totalAmount.ToString("n"), _f1, Brushes.Black, _rightMargin, line, _right)
                 End If
 
                 _itemIndex += 1

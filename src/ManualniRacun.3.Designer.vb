@@ -1385,7 +1385,7 @@ Partial Class ManualniRacun
         '
         'BtnRacuni
         '
-        Me.BtnRacuni.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.BtnRacuni.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.BtnRacuni.BackColor = System.Drawing.Color.Black
         Me.BtnRacuni.Cursor = System.Windows.Forms.Cursors.Hand
         Me.BtnRacuni.FlatAppearance.BorderColor = System.Drawing.Color.LightGoldenrodYellow

@@ -85,8 +85,8 @@ Public Class PinSend
 
     Private Async Sub BtnOk_Click(sender As Object, e As EventArgs) Handles BtnOk.Click
 
-        ' BtnOk's DialogResult is Cancel in the designer, so it is reset to None here. Otherwise
-        ' an OK click would close the dialog as Cancelled, even during a wrong-PIN retry.
+        ' BtnOk carries no DialogResult (one set on it would close the dialog after this handler,
+        ' even during a wrong-PIN retry), and the form's is reset to None here.
         DialogResult = Windows.Forms.DialogResult.None
 
         ' MaxLength is 4, so a shorter entry is the only invalid length left to reject.

@@ -9,3 +9,4 @@ Imports System.Runtime.InteropServices
 <Assembly: ComVisible(False)>
 <Assembly: AssemblyVersion("2.3.0.0")>
 <Assembly: AssemblyFileVersion("2.3.0.0")>
+<Assembly: Runtime.CompilerServices.InternalsVisibleTo("KasaMiddle.Tests")>

@@ -1,0 +1,91 @@
+Imports KasaMiddle.MidlDatabaseDataSetTableAdapters
+Imports Newtonsoft.Json
+
+Public Class DeviceTests
+    Private Shared Function Sale(invoiceType As Integer, transactionType As Integer, ParamArray items() As ReqToFisk.art) As ReqToFisk
+        Dim req As New ReqToFisk With {.cashier = "Ana", .buyerId = " ", .invoiceType = invoiceType, .transactionType = transactionType, .print = 1}
+        req.item.AddRange(items)
+        req.payment.Add(New ReqToFisk.paymentModel With {.amount = items.Sum(Function(i) i.totalAmount), .paymentType = 1})
+        Return req
+    End Function
+
+    Friend Shared Function Art(name As String, price As Double, quantity As Double, label As String) As ReqToFisk.art
+        Return New ReqToFisk.art With {.name = name, .unitPrice = price, .quantity = quantity, .totalAmount = price * quantity, .labels = New List(Of String) From {label}}
+    End Function
+
+    Private Shared Function Printed() As Integer
+        Dim folder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Return If(Directory.Exists(folder), Directory.GetFiles(folder, "*.pdf").Length, 0)
+    End Function
+
+    Private Shared Sub WaitForPrint(count As Integer)
+        For i = 1 To 100
+            If Printed() >= count Then Return
+            Threading.Thread.Sleep(100)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub InvoiceIsFiscalizedStoredPrintedAndReprinted()
+        StartDevice()
+        NewDatabase()
+        Dim before = Printed()
+        Dim main As New Main
+        Dim req = Sale(3, 0, Art("Hleb", 50, 2, "Ђ"), Art("Mleko", 120, 1, "Е"))
+        Assert.Empty(Answering(Sub() Assert.True(main.FromManualRac(req)), "OK"))
+        WaitForPrint(before + 1)
+        Assert.Equal(before + 1, Printed())
+
+        Dim ds As New MidlDatabaseDataSet
+        Call New RacuniTableAdapter().Broj(ds.Racuni, Date.Today, Date.Today.AddDays(1), "")
+        Dim row = ds.Racuni.Rows.Cast(Of DataRow).Last()
+        Dim reply = JsonConvert.DeserializeObject(Of OdgovorModel)(CStr(row("RESPOND")))
+        Assert.Matches("^A1B2C3D4-A1B2C3D4-\d+$", CStr(row("RACNUM")))
+        Assert.Equal(220.0, row("AM"))
+        Assert.Equal("ОП", row("TIP"))
+        Assert.Equal(2, JsonConvert.DeserializeObject(Of RacunModel)(CStr(row("SEND"))).items.Count)
+        Assert.Equal(16.6667 + 10.9091, reply.taxItems.Sum(Function(t) t.amount), 3)
+        Assert.Contains("Hleb", CStr(row("JOUR")))
+
+        req.reprint = 1
+        Assert.True(main.FromManualRac(req))
+        WaitForPrint(before + 2)
+        Assert.Equal(before + 2, Printed())
+        Call New RacuniTableAdapter().Broj(ds.Racuni, Date.Today, Date.Today.AddDays(1), "")
+        Assert.Equal(1, ds.Racuni.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub VirtualDeviceFiscalizesWithCertificateAndPac()
+        StartDevice()
+        NewDatabase()
+        AppSettings.UseVpfr = True
+        Try
+            Dim req = Sale(3, 0, Art("Hleb", 50, 1, "Ђ"))
+            req.print = 0
+            Assert.Empty(Answering(Sub() Assert.True(New Main().FromManualRac(req)), "OK"))
+            Dim ds As New MidlDatabaseDataSet
+            Call New RacuniTableAdapter().Broj(ds.Racuni, Date.Today, Date.Today.AddDays(1), "")
+            Assert.Equal(1, ds.Racuni.Rows.Count)
+            Dim wrongPac As New Komunikacija("", AppSettings.VpfrUrl, AppSettings.CertName, "WRONG", "id")
+            Assert.Contains("PAC", wrongPac.VSDCInvoice(New RacunModel))
+        Finally
+            AppSettings.UseVpfr = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DeviceThatDoesNotAnswerGivesTheProgramsMessage()
+        NewDatabase()
+        Dim address = AppSettings.LpfrAddress
+        AppSettings.LpfrAddress = "http://127.0.0.1:9/api/v3"
+        Try
+            Dim result As Boolean = True
+            Assert.Single(Answering(Sub() result = New Main().FromManualRac(Sale(3, 0, Art("Hleb", 50, 1, "Ђ"))), "OK"))
+            Assert.False(result)
+            Assert.Equal({"ESIR upozorenje"}, Answering(Sub() Assert.False(New Komunikacija(AppSettings.LpfrAddress).ESDCAvailable()), "OK"))
+        Finally
+            AppSettings.LpfrAddress = address
+        End Try
+    End Sub
+End Class

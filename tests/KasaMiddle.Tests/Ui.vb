@@ -77,7 +77,7 @@ Public Module Ui
         Dim kom As New Komunikacija(address)
         If kom.ESDCStatus().StartsWith("{") Then Return
         Dim device = Process.Start(New ProcessStartInfo("mono", $"FiscalDevice.exe {New Uri(address).Port}") With {.UseShellExecute = False})
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() device.Kill()
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() device.Kill()
         For i = 1 To 50
             If kom.ESDCStatus().StartsWith("{") Then Exit For
             Thread.Sleep(100)

@@ -250,10 +250,13 @@ Public Class ClientsShow
             New_Klijent.Item(3) = Pib
             New_Klijent.Item(4) = Mbr
 
-            ' EndEdit commits the row still being edited after AddNew into the Klijenti table, so
-            ' the following Update can send it to the database.
-            Me.KlijentiBindingSource.EndEdit()
+            ' EndEdit on the new row commits it into the Klijenti table, so the following Update
+            ' can send it to the database. The BindingSource's EndEdit commits only its current
+            ' row, which need not be the new one.
+            New_Klijent.EndEdit()
             Me.KlijentiTableAdapter.Update(Me.MidlDatabaseDataSet.Klijenti)
+            ' Redraws the grid from the table, so it shows the stored row once.
+            Me.KlijentiBindingSource.ResetBindings(False)
 
         Else
 

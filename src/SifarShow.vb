@@ -64,14 +64,14 @@ Public Class SifarShow
     ''' Adds the article (isNew) or changes the one at list position index, and stores it.
     ''' </summary>
     Public Sub PromeniArt(index As Integer, gtin As String, naziv As String, jmere As String, jcena As Double, labels As String, opis As String, isNew As Boolean)
-        Dim row As DataRowView = If(isNew, SifarBindingSource.AddNew(), SifarBindingSource(index))
+        Dim row = If(isNew, MidlDatabaseDataSet.Sifar.NewRow(), CType(SifarBindingSource(index), DataRowView).Row)
         row("gtin") = gtin
         row("naziv") = naziv
         row("jmere") = jmere
         row("jcena") = jcena
         row("labels") = labels
         row("opis") = opis
-        SifarBindingSource.EndEdit()
+        If isNew Then MidlDatabaseDataSet.Sifar.Rows.Add(row)
         SifarTableAdapter.Update(MidlDatabaseDataSet.Sifar)
     End Sub
 

@@ -13,28 +13,14 @@ Public Class DeviceTests
         Return New ReqToFisk.art With {.name = name, .unitPrice = price, .quantity = quantity, .totalAmount = price * quantity, .labels = New List(Of String) From {label}}
     End Function
 
-    Private Shared Function Printed() As Integer
-        Dim folder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Return If(Directory.Exists(folder), Directory.GetFiles(folder, "*.pdf").Length, 0)
-    End Function
-
-    Private Shared Sub WaitForPrint(count As Integer)
-        For i = 1 To 100
-            If Printed() >= count Then Return
-            Threading.Thread.Sleep(100)
-        Next
-    End Sub
-
     <Fact>
     Public Sub InvoiceIsFiscalizedStoredPrintedAndReprinted()
         StartDevice()
         NewDatabase()
-        Dim before = Printed()
+        Dim printedAfter = Date.Now.AddSeconds(-1)
         Dim main As New Main
         Dim req = Sale(3, 0, Art("Hleb", 50, 2, "Ђ"), Art("Mleko", 120, 1, "Е"))
         Assert.Empty(Answering(Sub() Assert.True(main.FromManualRac(req)), "OK"))
-        WaitForPrint(before + 1)
-        Assert.Equal(before + 1, Printed())
 
         Dim ds As New MidlDatabaseDataSet
         Call New RacuniTableAdapter().Broj(ds.Racuni, Date.Today, Date.Today.AddDays(1), "")
@@ -46,11 +32,16 @@ Public Class DeviceTests
         Assert.Equal(2, JsonConvert.DeserializeObject(Of RacunModel)(CStr(row("SEND"))).items.Count)
         Assert.Equal(16.6667 + 10.9091, reply.taxItems.Sum(Function(t) t.amount), 3)
         Assert.Contains("Hleb", CStr(row("JOUR")))
+        Dim receipt = ReceiptText(printedAfter, CStr(row("RACNUM")))
+        For Each line In {CStr(row("RACNUM")), "Hleb ( Ђ )", "Mleko ( Е )", "Укупан порез:"}
+            Assert.Contains(line, receipt)
+        Next
 
         req.reprint = 1
+        Dim reprintedAfter = Date.Now
+        Threading.Thread.Sleep(1000)
         Assert.True(main.FromManualRac(req))
-        WaitForPrint(before + 2)
-        Assert.Equal(before + 2, Printed())
+        Assert.Contains(CStr(row("RACNUM")), ReceiptText(reprintedAfter, CStr(row("RACNUM"))))
         Call New RacuniTableAdapter().Broj(ds.Racuni, Date.Today, Date.Today.AddDays(1), "")
         Assert.Equal(1, ds.Racuni.Rows.Count)
     End Sub

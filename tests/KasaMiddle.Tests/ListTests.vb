@@ -7,18 +7,6 @@ Public Class ListTests
         Return Application.OpenForms.OfType(Of T)().Last()
     End Function
 
-    Private Shared Function ReceiptText(count As Integer) As String
-        Dim folder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        For i = 1 To 100
-            If Directory.Exists(folder) AndAlso Directory.GetFiles(folder, "*.pdf").Length >= count Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
-        Threading.Thread.Sleep(500)
-        Dim latest = New DirectoryInfo(folder).GetFiles("*.pdf").OrderBy(Function(f) f.LastWriteTime).Last()
-        Dim pdftotext = Process.Start(New ProcessStartInfo("pdftotext", $"""{latest.FullName}"" -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Return pdftotext.StandardOutput.ReadToEnd()
-    End Function
-
     <Fact>
     Public Sub ArticlesAreAddedEditedDeletedAndPickedIntoAnInvoice()
         NewDatabase()
@@ -126,10 +114,9 @@ Public Class ListTests
         frm.TxtLabels.Text = "Ђ"
         frm.BtnAddArt.PerformClick()
         frm.BtnAddGot.PerformClick()
-        Dim folder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Dim before = If(Directory.Exists(folder), Directory.GetFiles(folder, "*.pdf").Length, 0)
+        Dim printedAfter = Date.Now.AddSeconds(-1)
         Assert.Empty(Answering(Sub() frm.BtnNaplati.PerformClick(), "OK"))
-        Dim receipt = ReceiptText(before + 1)
+        Dim receipt = Ui.ReceiptText(printedAfter, "Alfa doo")
         Assert.Contains("Alfa doo", receipt)
         Assert.Contains("123456789", receipt)
         frm.Close()

@@ -78,7 +78,7 @@ Public Module Ui
         If kom.ESDCStatus().StartsWith("{") Then Return
         Dim device = Process.Start(New ProcessStartInfo("mono", $"FiscalDevice.exe {New Uri(address).Port}") With {.UseShellExecute = False})
         AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() device.Kill()
-        For i = 1 To 50
+        For i = 1 To 150
             If kom.ESDCStatus().StartsWith("{") Then Exit For
             Thread.Sleep(100)
         Next
@@ -93,6 +93,25 @@ Public Module Ui
         Pump()
         Return Application.OpenForms.OfType(Of ManualniRacun)().Last()
     End Function
+
+    ''' <summary>
+    ''' The text of the newest printed receipt, once it holds expected (at most 20 seconds).
+    ''' </summary>
+    Public Function ReceiptText(after As Date, expected As String) As String
+        Dim folder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim text = ""
+        For i = 1 To 100
+            Dim latest = If(Directory.Exists(folder), New DirectoryInfo(folder).GetFiles("*.pdf").Where(Function(f) f.LastWriteTime >= after).OrderBy(Function(f) f.LastWriteTime).LastOrDefault(), Nothing)
+            If latest IsNot Nothing Then
+                Dim pdftotext = Process.Start(New ProcessStartInfo("pdftotext", $"""{latest.FullName}"" -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
+                text = pdftotext.StandardOutput.ReadToEnd()
+                If text.Contains(expected) Then Exit For
+            End If
+            Threading.Thread.Sleep(200)
+        Next
+        Return text
+    End Function
+
 End Module
 
 Public Module Keys

@@ -58,6 +58,14 @@ Public Class DeviceTests
             Dim ds As New MidlDatabaseDataSet
             Call New RacuniTableAdapter().Broj(ds.Racuni, Date.Today, Date.Today.AddDays(1), "")
             Assert.Equal(1, ds.Racuni.Rows.Count)
+            Dim main As New Main
+            main.Show()
+            Assert.Equal({"Limitirani V-PFR u demo verziji van sandboksa"}, Answering(Sub() main.BtnRacun.PerformClick(), "OK"))
+            Dim frm = Application.OpenForms.OfType(Of ManualniRacun)().Last()
+            Assert.True(frm.IsVirtual)
+            Assert.Equal(3, frm.ListLabels.Items.Count)
+            frm.Close()
+            main.Close()
             Dim wrongPac As New Komunikacija("", AppSettings.VpfrUrl, AppSettings.CertName, "WRONG", "id")
             Assert.Contains("PAC", wrongPac.VSDCInvoice(New RacunModel))
         Finally

@@ -2,7 +2,7 @@ Imports KasaMiddle.MidlDatabaseDataSetTableAdapters
 Imports Newtonsoft.Json
 
 Public Class DeviceTests
-    Private Shared Function Sale(invoiceType As Integer, transactionType As Integer, ParamArray items() As ReqToFisk.art) As ReqToFisk
+    Friend Shared Function Sale(invoiceType As Integer, transactionType As Integer, ParamArray items() As ReqToFisk.art) As ReqToFisk
         Dim req As New ReqToFisk With {.cashier = "Ana", .buyerId = " ", .invoiceType = invoiceType, .transactionType = transactionType, .print = 1}
         req.item.AddRange(items)
         req.payment.Add(New ReqToFisk.paymentModel With {.amount = items.Sum(Function(i) i.totalAmount), .paymentType = 1})

@@ -129,9 +129,8 @@ Public Class ListTests
         StartDevice()
         Dim main As New Main
         main.Show()
-        Dim req As New ReqToFisk With {.cashier = "Ana", .buyerId = " ", .invoiceType = 3, .transactionType = 0}
-        req.item.Add(DeviceTests.Art("Hleb", 50, 2, "Ђ"))
-        req.payment.Add(New ReqToFisk.paymentModel With {.amount = 100, .paymentType = 1})
+        Dim req = DeviceTests.Sale(3, 0, DeviceTests.Art("Hleb", 50, 2, "Ђ"))
+        req.print = 0
         Assert.True(main.FromManualRac(req))
         Call New RacuniTableAdapter().Insert("{}", "{}", Date.Now, "", 33, "ОП", "")
 

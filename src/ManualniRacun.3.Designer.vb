@@ -535,6 +535,7 @@ Partial Class ManualniRacun
         Me.GroupItem.Controls.Add(Me.ListLabels)
         Me.GroupItem.Controls.Add(Me.BtnDelArt)
         Me.GroupItem.Controls.Add(Me.BtnAddArt)
+        Me.GroupItem.Controls.Add(Me.BtnModifyArt)
         Me.GroupItem.Controls.Add(Me.DataArtikla)
         Me.GroupItem.Controls.Add(Me.TxtLabels)
         Me.GroupItem.Controls.Add(Me.TaxLabel)
@@ -548,7 +549,6 @@ Partial Class ManualniRacun
         Me.GroupItem.Controls.Add(Me.ArticleNameLabel)
         Me.GroupItem.Controls.Add(Me.TxtBarkod)
         Me.GroupItem.Controls.Add(Me.BarCodeLabel)
-        Me.GroupItem.Controls.Add(Me.BtnModifyArt)
         Me.GroupItem.Controls.Add(Me.ArticleGroupBox)
         Me.GroupItem.ForeColor = System.Drawing.Color.White
         Me.GroupItem.Location = New System.Drawing.Point(12, 205)
@@ -569,6 +569,7 @@ Partial Class ManualniRacun
         '
         'BtnModifyArt
         '
+        Me.BtnModifyArt.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.BtnModifyArt.BackColor = System.Drawing.Color.Black
         Me.BtnModifyArt.Cursor = System.Windows.Forms.Cursors.Hand
         Me.BtnModifyArt.FlatAppearance.BorderColor = System.Drawing.Color.Goldenrod
@@ -630,6 +631,7 @@ Partial Class ManualniRacun
         '
         'BtnArtikli
         '
+        Me.BtnArtikli.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.BtnArtikli.BackColor = System.Drawing.Color.Black
         Me.BtnArtikli.Cursor = System.Windows.Forms.Cursors.Hand
         Me.BtnArtikli.FlatAppearance.BorderColor = System.Drawing.Color.Goldenrod
@@ -662,6 +664,7 @@ Partial Class ManualniRacun
         '
         'BtnDelArt
         '
+        Me.BtnDelArt.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.BtnDelArt.BackColor = System.Drawing.Color.Black
         Me.BtnDelArt.Cursor = System.Windows.Forms.Cursors.Hand
         Me.BtnDelArt.FlatAppearance.BorderColor = System.Drawing.Color.DarkRed
@@ -679,6 +682,7 @@ Partial Class ManualniRacun
         '
         'BtnAddArt
         '
+        Me.BtnAddArt.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.BtnAddArt.BackColor = System.Drawing.Color.Black
         Me.BtnAddArt.Cursor = System.Windows.Forms.Cursors.Hand
         Me.BtnAddArt.FlatAppearance.BorderColor = System.Drawing.Color.DarkOliveGreen

@@ -60,7 +60,9 @@ Public Class InvoiceScreenTests
             Assert.Equal({"Mleko/l", "Hleb/kom"}, frm.DataArtikla.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)))
             Assert.Equal(295.5.ToString("n"), frm.TxtUkupNapl.Text)
 
-            ' An invalid entry keeps ArtMod open; a valid one changes the line.
+            ' The button stands below the grown list, in front of it; an invalid entry keeps ArtMod open; a valid one changes the line.
+            Dim center = frm.BtnModifyArt.Location + New Size(frm.BtnModifyArt.Width \ 2, frm.BtnModifyArt.Height \ 2)
+            Assert.True(frm.BtnModifyArt.Top >= frm.DataArtikla.Bottom AndAlso frm.GroupItem.GetChildAtPoint(center) Is frm.BtnModifyArt)
             frm.DataArtikla.Rows(0).Selected = True
             Dim stillOpen As Boolean
             Answering(Sub() frm.BtnModifyArt.PerformClick(),

@@ -3,7 +3,8 @@
 ' when it is built off Windows and hands the work on to SQLite through Mono.Data.Sqlite. Only the
 ' members that the program calls are here. The SQL runs as written, but for what SQLite lacks:
 ' #M/D/YYYY H:M:S# date literals and "AUTOINCREMENT PRIMARY KEY" columns. Dates are stored as
-' 'yyyy-MM-dd HH:mm:ss' text, so BETWEEN compares them as dates.
+' 'yyyy-MM-dd HH:mm:ss' text, so BETWEEN compares them as dates. A number compared with LIKE is
+' turned into text as the Access engine does, with the current culture's decimal separator.
 Imports System.Globalization
 Imports System.IO
 Imports System.Text.RegularExpressions
@@ -115,6 +116,8 @@ Namespace Global.System.Data.OleDb
                 Function(m) "'" & Stored(New Date(CInt(m.Groups(3).Value), CInt(m.Groups(1).Value), CInt(m.Groups(2).Value),
                                                   CInt(Val(m.Groups(4).Value)), CInt(Val(m.Groups(5).Value)), CInt(Val(m.Groups(6).Value)))) & "'")
             sql = Regex.Replace(sql, "\bAUTOINCREMENT\s+PRIMARY\s+KEY\b", "INTEGER PRIMARY KEY AUTOINCREMENT", RegexOptions.IgnoreCase)
+            Dim point = CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator.Replace("'", "''")
+            sql = Regex.Replace(sql, "\b(\w+)\s+LIKE\b", Function(m) String.Format("(CASE WHEN typeof({0}) IN ('integer', 'real') THEN replace(printf('%.15g', {0}), '.', '{1}') ELSE {0} END) LIKE", m.Groups(1).Value, point), RegexOptions.IgnoreCase)
             Dim cmd As New SqliteCommand(sql, Connection.Inner)
             For Each parameter In Parameters
                 cmd.Parameters.Add(New SqliteParameter With {.Value = Stored(parameter.Value)})

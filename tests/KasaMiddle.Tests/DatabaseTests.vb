@@ -40,7 +40,7 @@ Public Class DatabaseTests
         Assert.Equal({"", "X-X-7"}, ds.Racuni.Rows.Cast(Of DataRow).Select(Function(r) r("RACNUM").ToString()))
         racuni.Broj(ds.Racuni, dayFrom, dayTo, "X-7")
         Assert.Equal(1, ds.Racuni.Rows.Count)
-        racuni.Iznos(ds.Racuni, dayFrom, dayTo, "150")
+        racuni.Iznos(ds.Racuni, dayFrom, dayTo, "150,5")
         Assert.Equal("X-X-7", ds.Racuni.Rows.Cast(Of DataRow).Single()("RACNUM"))
         ds.Racuni.Rows(0).Delete()
         racuni.Update(ds)

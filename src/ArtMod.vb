@@ -52,10 +52,10 @@ Public Class ArtMod
 
         TxtBarkod.Text = Barcode
         TxtNaziv.Text = Naziv
-        ' Format "n" adds group separators and two decimals; under en-US, 1234.5 shows as
-        ' "1,234.50".
-        TxtJcene.Text = Jcena.ToString("n")
-        TxtQuantity.Text = Quantity.ToString("n")
+        ' Like format "n", this adds group separators and at least two decimals (under en-US,
+        ' 1234.5 shows as "1,234.50"), but keeps further decimals, so 0.125 saves back unchanged.
+        TxtJcene.Text = Jcena.ToString("#,0.00##########")
+        TxtQuantity.Text = Quantity.ToString("#,0.00##########")
         TxtLabels.Text = Labels
 
         ' Selecting the first rate lets "Dodaj" work without a click in the list.

@@ -222,9 +222,9 @@ Public Class ClientsShow
         Dim ClientDataWindow As New ClientData
         ClientDataWindow.Par = Me
         ClientDataWindow.IsNew = False
-        ' Index is a position in the binding source list, not the ID column. It stays valid only
-        ' while the list keeps the same rows and order until PromeniKlijenta is called with it.
-        Dim Ind As Integer = KlijentiBindingSource.IndexOf(KlijentiBindingSource.Current)
+        ' Index is the client's ID, not a position in the list, so it still names the same client
+        ' after a filter box or a delete has changed the list before PromeniKlijenta is called.
+        Dim Ind As Integer = KlijentiBindingSource.Current("ID")
         ClientDataWindow.Index = Ind
 
         If IsDBNull(KlijentiBindingSource.Current(1)) = False Then ClientDataWindow.Naziv = KlijentiBindingSource.Current(1)
@@ -237,8 +237,9 @@ Public Class ClientsShow
     End Sub
 
     ''' <summary>
-    ''' When IsNew is False, id is the list position taken in PromenaKlijenta and is passed to
-    ''' KlijentiBindingSource.Item. When IsNew is True, id is not read.
+    ''' When IsNew is False, id is the client's ID taken in PromenaKlijenta. A client that a filter
+    ''' has left out of the list is found after all clients are read again; a deleted one is left
+    ''' as it is. When IsNew is True, id is not read.
     ''' </summary>
     Public Sub PromeniKlijenta(id As Integer, Naziv As String, Adresa As String, Pib As String, Mbr As String, IsNew As Boolean)
 
@@ -260,13 +261,21 @@ Public Class ClientsShow
 
         Else
 
-            Dim Stari_Klijent As DataRowView = KlijentiBindingSource.Item(id)
+            Dim Ind As Integer = KlijentiBindingSource.Find("ID", id)
+            If Ind < 0 Then
+                Me.KlijentiTableAdapter.Fill(Me.MidlDatabaseDataSet.Klijenti)
+                Ind = KlijentiBindingSource.Find("ID", id)
+                If Ind < 0 Then Exit Sub
+            End If
+            Dim Stari_Klijent As DataRowView = KlijentiBindingSource.Item(Ind)
             Stari_Klijent.Item(1) = Naziv
             Stari_Klijent.Item(2) = Adresa
             Stari_Klijent.Item(3) = Pib
             Stari_Klijent.Item(4) = Mbr
 
-            Me.KlijentiBindingSource.EndEdit()
+            ' As for a new row, EndEdit on the edited row itself commits it, as it need not be the
+            ' current one.
+            Stari_Klijent.EndEdit()
             Me.KlijentiTableAdapter.Update(Me.MidlDatabaseDataSet.Klijenti)
 
         End If

@@ -78,7 +78,7 @@ Public Class DataForm
 
         ' Only the date part of each picker is used, so the query covers whole days from the first
         ' to the last selected date.
-        Dim From As Date = New Date(FromDateTimePicker.Value.Year, FromDateTimePicker.Value.Month, FromDateTimePicker.Value.Day, 0, 0, 1)
+        Dim From As Date = New Date(FromDateTimePicker.Value.Year, FromDateTimePicker.Value.Month, FromDateTimePicker.Value.Day, 0, 0, 0)
         Dim ToDate As Date = New Date(ToDateTimePicker.Value.Year, ToDateTimePicker.Value.Month, ToDateTimePicker.Value.Day, 23, 59, 59)
         RacuniTableAdapter.Broj(MidlDatabaseDataSet.Racuni, From, ToDate, TxtSearch.Text)
         RacuniBindingSource.MoveLast()
@@ -111,7 +111,7 @@ Public Class DataForm
 
     Private Sub ShowBills()
 
-        Dim From As Date = New Date(FromDateTimePicker.Value.Year, FromDateTimePicker.Value.Month, FromDateTimePicker.Value.Day, 0, 0, 1)
+        Dim From As Date = New Date(FromDateTimePicker.Value.Year, FromDateTimePicker.Value.Month, FromDateTimePicker.Value.Day, 0, 0, 0)
         Dim ToDate As Date = New Date(ToDateTimePicker.Value.Year, ToDateTimePicker.Value.Month, ToDateTimePicker.Value.Day, 23, 59, 59)
         If RBBr.Checked Then
             RacuniTableAdapter.Broj(MidlDatabaseDataSet.Racuni, From, ToDate, TxtSearch.Text)

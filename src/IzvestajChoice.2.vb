@@ -69,9 +69,9 @@ Public Class IzvestajChoice
 
         If RBDanas.Checked = True Then
             Dim dta As DateTime = DateTime.Now
-            ' Today's range runs from 00:00:01 to 23:59:59, the same bounds used for a custom
+            ' Today's range runs from 00:00:00 to 23:59:59, the same bounds used for a custom
             ' period.
-            OdDate = New DateTime(dta.Year, dta.Month, dta.Day, 0, 0, 1)
+            OdDate = New DateTime(dta.Year, dta.Month, dta.Day, 0, 0, 0)
             DoDate = New DateTime(dta.Year, dta.Month, dta.Day, 23, 59, 59)
             ReportList = ReadAndConvertFromDatabase(OdDate, DoDate)
 
@@ -79,7 +79,7 @@ Public Class IzvestajChoice
             ' If the dates fail validation, ReportList stays empty and no report is made. The
             ' highlighted field shows the problem.
             If DatumsGood() = True Then
-                OdDate = New DateTime(CInt(TxtOdGodina.Text), CInt(TxtOdMesec.Text), CInt(TxtOdDan.Text), 0, 0, 1)
+                OdDate = New DateTime(CInt(TxtOdGodina.Text), CInt(TxtOdMesec.Text), CInt(TxtOdDan.Text), 0, 0, 0)
                 DoDate = New DateTime(CInt(TxtDoGodina.Text), CInt(TxtDoMesec.Text), CInt(TxtDoDan.Text), 23, 59, 59)
                 ReportList = ReadAndConvertFromDatabase(OdDate, DoDate)
 
@@ -122,7 +122,7 @@ Public Class IzvestajChoice
                             ' only this deduction. The sale itself is still counted below.
                             Try
                                 Dim res As DateTime = DateTime.Parse(rac.Rac.referentDocumentDT)
-                                Dim resOD As DateTime = New DateTime(res.Year, res.Month, res.Day, 0, 0, 1)
+                                Dim resOD As DateTime = New DateTime(res.Year, res.Month, res.Day, 0, 0, 0)
                                 Dim resDO As DateTime = New DateTime(res.Year, res.Month, res.Day, 23, 59, 59)
                                 Dim avansList As New List(Of IzvModel)
                                 ' ReadAndConvertFromDatabase also rewrites TxtStatus, so the

@@ -70,12 +70,12 @@ Public Class IzvestajChoice
 
         If Me.RBDanas.Checked = True Then
             Dim Curent As Date = Date.Now
-            ' The day window runs from 00:00:01 to 23:59:59.
-            OdDate = New Date(Curent.Year, Curent.Month, Curent.Day, 0, 0, 1)
+            ' The day window runs from 00:00:00 to 23:59:59.
+            OdDate = New Date(Curent.Year, Curent.Month, Curent.Day, 0, 0, 0)
             DoDate = New Date(Curent.Year, Curent.Month, Curent.Day, 23, 59, 59)
             RList = ReadAndConvertFromDatabase(OdDate, DoDate)
         Else
-            OdDate = New Date(Me.FromDateTimePicker.Value.Year, Me.FromDateTimePicker.Value.Month, Me.FromDateTimePicker.Value.Day, 0, 0, 1)
+            OdDate = New Date(Me.FromDateTimePicker.Value.Year, Me.FromDateTimePicker.Value.Month, Me.FromDateTimePicker.Value.Day, 0, 0, 0)
             DoDate = New Date(Me.ToDateTimePicker.Value.Year, Me.ToDateTimePicker.Value.Month, Me.ToDateTimePicker.Value.Day, 23, 59, 59)
             RList = ReadAndConvertFromDatabase(OdDate, DoDate)
         End If
@@ -113,7 +113,7 @@ Public Class IzvestajChoice
                             ' is not counted twice. Any parse or lookup failure is swallowed and
                             ' leaves PDVUplat unchanged for this receipt.
                             Dim RefDT As Date = Date.Parse(Rn.Rac.referentDocumentDT)
-                            Dim RefOdDate As New Date(RefDT.Year, RefDT.Month, RefDT.Day, 0, 0, 1)
+                            Dim RefOdDate As New Date(RefDT.Year, RefDT.Month, RefDT.Day, 0, 0, 0)
                             Dim RefDoDate As New Date(RefDT.Year, RefDT.Month, RefDT.Day, 23, 59, 59)
                             ' The lookup spans the whole day of the referenced document because
                             ' the match is made on the invoice number, not on the timestamp. It

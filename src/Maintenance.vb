@@ -46,11 +46,12 @@ Friend Class Maintenance
         ' Otvori .zip arhivu
         Try
             ' Any failure here, including a file that already exists in the target folder, is
-            ' shown to the user and not rethrown, so the caller cannot tell whether extraction
+            ' shown to the user and then rethrown, so the caller does not go on as if extraction
             ' succeeded.
             ZipFile.ExtractToDirectory(sourceZipFilePath, targetZipFilePath)
         Catch ex As Exception
             TransMessageBox.Show(ex.Message, "", MessageBoxButtons.OK, MessageBoxIcon.None)
+            Throw
         End Try
     End Sub
 

@@ -134,8 +134,8 @@ Partial Public Class ManualniRacun
         End If
         If TxtJcena.Text <> "" Then
             ' Compares after converting the text to a number, so any text that converts to zero is
-            ' rejected.
-            If TxtJcena.Text = 0 Then
+            ' rejected, and so is text that does not convert.
+            If Not IsNumeric(TxtJcena.Text) OrElse TxtJcena.Text = 0 Then
                 TxtJcena.BackColor = Color.Pink : Valid = False
             End If
         End If
@@ -143,7 +143,7 @@ Partial Public Class ManualniRacun
             Txtkol.BackColor = Color.Pink : Valid = False
         End If
         If Txtkol.Text <> "" Then
-            If Txtkol.Text = 0 Then
+            If Not IsNumeric(Txtkol.Text) OrElse Txtkol.Text = 0 Then
                 Txtkol.BackColor = Color.Pink : Valid = False
             End If
         End If
@@ -309,7 +309,7 @@ Partial Public Class ManualniRacun
 
         If CheckAvans.Checked And TxtAvans.Text <> "" Then
             If TxtRefDocBr.Text = "" Then TxtRefDocBr.BackColor = Color.Pink : valid = False
-            If TxtAvans.Text = 0 Then TxtAvans.BackColor = Color.Pink : valid = False
+            If Not IsNumeric(TxtAvans.Text) OrElse TxtAvans.Text = 0 Then TxtAvans.BackColor = Color.Pink : valid = False
             ' CheckRefDocBr returns False for an empty number, so an empty reference is always
             ' rejected in these branches.
             If CheckRefDocBr() = False Then
@@ -416,8 +416,9 @@ Partial Public Class ManualniRacun
         Catch ex As Exception
         End Try
 
-        ' The advance counts toward payment like the other methods.
-        sumPlacanje = gotovina + kartica + virman + voucer + instant + drugi + cek + avans
+        ' The advance counts toward payment like the other methods. The sum is rounded to two
+        ' decimals like the amounts, so amounts that add up to the total compare equal to it.
+        sumPlacanje = Math.Round(gotovina + kartica + virman + voucer + instant + drugi + cek + avans, 2)
 
         'check sum
         If sumPlacanje < sumNaplata Then valid = False
@@ -465,8 +466,8 @@ Partial Public Class ManualniRacun
         End If
 
         If TxtBrKasa.Text <> "" Then
-            ' The " / " separator is used only when the cashier name is longer than one character.
-            If Req.cashier.Length > 1 Then
+            ' The " / " separator is used only when a cashier name was entered.
+            If Req.cashier.Length > 0 Then
                 Req.cashier += " / " & TxtBrKasa.Text
             Else
                 Req.cashier += TxtBrKasa.Text

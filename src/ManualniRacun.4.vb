@@ -280,8 +280,7 @@ Partial Public Class ManualniRacun
 
     ''' <summary>
     ''' All checks run without an early return, so every bad field is marked together. Price and
-    ''' quantity must be numeric text, because CDbl throws on anything else, and they must be
-    ''' nonzero.
+    ''' quantity must be numeric text that CDbl can read, and they must be nonzero.
     ''' </summary>
     Public Function CheckArt() As Boolean
 
@@ -302,7 +301,7 @@ Partial Public Class ManualniRacun
             IsValid = False
         End If
         If TxtJcena.Text <> "" Then
-            If CDbl(TxtJcena.Text) = 0 Then
+            If Not IsNumeric(TxtJcena.Text) OrElse CDbl(TxtJcena.Text) = 0 Then
                 TxtJcena.BackColor = Color.Pink
                 IsValid = False
             End If
@@ -313,7 +312,7 @@ Partial Public Class ManualniRacun
             IsValid = False
         End If
         If Txtkol.Text <> "" Then
-            If CDbl(Txtkol.Text) = 0 Then
+            If Not IsNumeric(Txtkol.Text) OrElse CDbl(Txtkol.Text) = 0 Then
                 Txtkol.BackColor = Color.Pink
                 IsValid = False
             End If
@@ -376,7 +375,7 @@ Partial Public Class ManualniRacun
                 DataArtikla.SelectedRows.Item(0).Cells(2).Value = ArtMode.Jcena
                 DataArtikla.SelectedRows.Item(0).Cells(3).Value = ArtMode.Quantity
                 DataArtikla.SelectedRows.Item(0).Cells(4).Value = ArtMode.Labels
-                DataArtikla.SelectedRows.Item(0).Cells(5).Value = ArtMode.Jcena * ArtMode.Quantity
+                DataArtikla.SelectedRows.Item(0).Cells(5).Value = Math.Round(ArtMode.Jcena * ArtMode.Quantity, 2, MidpointRounding.AwayFromZero)
                 CalcTotal()
             Else
                 Return
@@ -609,7 +608,7 @@ Partial Public Class ManualniRacun
                 TxtRefDocBr.BackColor = Color.Pink
                 IsValid = False
             End If
-            If CDbl(TxtAvans.Text) = 0 Then
+            If Not IsNumeric(TxtAvans.Text) OrElse CDbl(TxtAvans.Text) = 0 Then
                 TxtAvans.BackColor = Color.Pink
                 IsValid = False
             End If
@@ -734,8 +733,10 @@ Partial Public Class ManualniRacun
         Catch ex As Exception
         End Try
 
-        SumPay = CashTotal + CardTotal + WirelessTotal + CouponTotal + InstantTotal +
-                 DrugiTotal + ChequeTotal + AdvPayTotal
+        ' Rounded to two decimals like the amounts, so amounts that add up to the total compare
+        ' equal to it.
+        SumPay = Math.Round(CashTotal + CardTotal + WirelessTotal + CouponTotal + InstantTotal +
+                 DrugiTotal + ChequeTotal + AdvPayTotal, 2)
 
         If SumPay < SumInput Then
             IsValid = False

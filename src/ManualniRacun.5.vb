@@ -15,9 +15,8 @@ Partial Public Class ManualniRacun
 
         'Sifra kase
         If TxtBrKasa.Text <> "" Then
-            ' The " / " separator is added only when the cashier text is longer than one
-            ' character.
-            If Req.cashier.Length > 1 Then
+            ' The " / " separator is added only when a cashier name was entered.
+            If Req.cashier.Length > 0 Then
                 Req.cashier += " / " & TxtBrKasa.Text
             Else
                 Req.cashier += TxtBrKasa.Text

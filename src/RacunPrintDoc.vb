@@ -185,6 +185,8 @@ Public Class RacunPrintDoc
         ' ── Phase 3: QR code + facility identity block ────────────────────────
         If _phase = 3 Then
             Dim qrBlockHeight As Integer = QRCode.Height + _fh * 4
+            ' A refund copy also has the signature block below the code.
+            If Racun.invoiceType = IT.Copy And _isRefund Then qrBlockHeight += _fh * 6
             If line + qrBlockHeight > _pageBottom Then
                 e.HasMorePages = True
                 Return
@@ -530,9 +532,10 @@ Public Class RacunPrintDoc
                 _taxIndex += 1
             Loop
 
-            ' All tax rows done — check space for total
+            ' All tax rows done — check space for total. The step stays 5, so the next page
+            ' prints the total before the footer.
             If line + _fh * 3 > _pageBottom Then
-                _phase2Step = 6
+                _phase2Step = 5
                 e.HasMorePages = True
                 Return line
             End If

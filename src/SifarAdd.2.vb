@@ -219,7 +219,7 @@ Public Class SifarAdd
         TxtNaziv.Clear()
         TxtJmere.Clear()
         ' The price is reset to a zero text rather than emptied.
-        TxtJcene.Text = "0,00"
+        TxtJcene.Text = "0" & separator & "00"
         TxtLabels.Clear()
 
         TxtOpis.Clear()

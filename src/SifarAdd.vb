@@ -282,7 +282,7 @@ Public Class SifarAdd
         TxtBarkod.Clear()
         TxtNaziv.Clear()
         TxtJmere.Clear()
-        TxtJcene.Text = "0,00"
+        TxtJcene.Text = "0" & separator & "00"
         TxtLabels.Clear()
         TxtOpis.Clear()
     End Sub

@@ -42,14 +42,15 @@ Public Class SifarShow
     End Sub
 
     ''' <summary>
-    ''' An edit hands SifarAdd the current article and its position in the list as Index.
+    ''' An edit hands SifarAdd the current article and its ID as Index, which still names it after a
+    ''' delete has moved the list.
     ''' </summary>
     Private Sub OpenSifarAdd(isNew As Boolean)
         Dim frm As New SifarAdd With {.Par = Me, .Tarifs = Tarifs, .IsNew = isNew}
         If Not isNew Then
             If SifarBindingSource.Count <= 0 Then Exit Sub
             Dim row As DataRowView = SifarBindingSource.Current
-            frm.Index = SifarBindingSource.Position
+            frm.Index = CInt(row("ID"))
             frm.Barcode = row("gtin").ToString
             frm.Naziv = row("naziv").ToString
             frm.Jmere = row("jmere").ToString
@@ -61,10 +62,13 @@ Public Class SifarShow
     End Sub
 
     ''' <summary>
-    ''' Adds the article (isNew) or changes the one at list position index, and stores it.
+    ''' Adds the article (isNew) or changes the one whose ID is index, and stores it. A deleted one
+    ''' is left as it is.
     ''' </summary>
     Public Sub PromeniArt(index As Integer, gtin As String, naziv As String, jmere As String, jcena As Double, labels As String, opis As String, isNew As Boolean)
-        Dim row = If(isNew, MidlDatabaseDataSet.Sifar.NewRow(), CType(SifarBindingSource(index), DataRowView).Row)
+        Dim position = SifarBindingSource.Find("ID", index)
+        If Not isNew AndAlso position < 0 Then Exit Sub
+        Dim row = If(isNew, MidlDatabaseDataSet.Sifar.NewRow(), CType(SifarBindingSource(position), DataRowView).Row)
         row("gtin") = gtin
         row("naziv") = naziv
         row("jmere") = jmere

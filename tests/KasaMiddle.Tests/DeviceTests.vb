@@ -44,6 +44,19 @@ Public Class DeviceTests
         Assert.Contains(CStr(row("RACNUM")), ReceiptText(reprintedAfter, CStr(row("RACNUM"))))
         Call New RacuniTableAdapter().Broj(ds.Racuni, Date.Today, Date.Today.AddDays(1), "")
         Assert.Equal(1, ds.Racuni.Rows.Count)
+
+        ' On pages of four lines, a fiscal receipt's tax total that does not fit under its tax row
+        ' is printed on the next page.
+        reply.invoiceCounterExtension = "ПП"
+        reply.taxItems.RemoveAt(1)
+        Dim fh = New Font("Arial", 10).Height
+        Dim doc As New RacunPrintDoc(JsonConvert.DeserializeObject(Of RacunModel)(CStr(ds.Racuni.Rows(0)("SEND"))), reply, New Bitmap(1, 1))
+        doc.DefaultPageSettings.PaperSize = New Printing.PaperSize("Roll", 280, 10 + fh * 6 + fh \ 2)
+        doc.DefaultPageSettings.Margins = New Printing.Margins(0, 0, 0, 0)
+        Threading.Thread.Sleep(1000)
+        Dim shortPagesAfter = Date.Now
+        doc.Print()
+        Assert.Contains("Укупан порез:", ReceiptText(shortPagesAfter, "Укупан порез:"))
     End Sub
 
     <Fact>

@@ -78,6 +78,12 @@ Public Class InvoiceScreenTests
             frm.DataArtikla.CurrentCell = frm.DataArtikla.Rows(1).Cells(1)
             Assert.Equal({"Brisanje stavke"}, Answering(Sub() frm.BtnDelArt.PerformClick(), "Yes"))
             Assert.Equal(1, frm.DataArtikla.Rows.Count)
+
+            ' A quantity with three decimals is saved back unchanged when only another field is edited.
+            AddByHand(frm, "Sir", "kg", "1000", "0,125", "Е")
+            frm.DataArtikla.Rows(1).Selected = True
+            Answering(Sub() frm.BtnModifyArt.PerformClick(), Typing(Sub(f) CType(f, ArtMod).TxtNaziv.Text = "Sir/kg", Sub(f) CType(f, ArtMod).BtnSave.PerformClick()))
+            Assert.Equal(0.125, CDbl(frm.DataArtikla.Rows(1).Cells(3).Value))
         Finally
             frm.Close()
             main.Close()
@@ -95,6 +101,19 @@ Public Class InvoiceScreenTests
             AddByHand(frm, "Sok", "kom", "80", "1", "X")
             Assert.Equal(0, frm.DataArtikla.Rows.Count)
             Assert.Equal(Color.Pink, frm.TxtLabels.BackColor)
+            AddByHand(frm, "Sok", "kom", ",", "1", "Ђ")
+            Assert.Equal(0, frm.DataArtikla.Rows.Count)
+            Assert.Equal(Color.Pink, frm.TxtJcena.BackColor)
+
+            ' Card and cheque amounts that add up to the total pay it exactly.
+            AddByHand(frm, "Guma", "kom", "0,3", "1", "Ђ")
+            frm.CheckKartica.Checked = True
+            frm.TxtKartica.Text = "0,1"
+            frm.CheckCek.Checked = True
+            frm.TxtCek.Text = "0,2"
+            Assert.True(frm.IsValidSum())
+            frm.RefreshRacun()
+
             AddByHand(frm, "Sok", "kom", "80", "1", "Ђ")
             frm.BtnAddGot.PerformClick()
             Assert.True(frm.CheckGotovina.Checked)

@@ -57,6 +57,24 @@ Public Class ListTests
         pick.BtnDodaj.PerformClick()
         Assert.Equal({"Hleb beli", "kom", 55.5.ToString("n"), "Ђ"}, {frm.TxtNaziv.Text, frm.TxtJmere.Text, frm.TxtJcena.Text, frm.TxtLabels.Text})
         frm.Close()
+
+        ' With a decimal point, the price box starts the next new article from the zero it began with.
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            list = Opened(Of SifarShow)(Sub() main.BtnArtikli.PerformClick())
+            add = Opened(Of SifarAdd)(Sub() list.BtnNew.PerformClick())
+            add.TxtNaziv.Text = "Sir"
+            add.TxtJmere.Text = "kg"
+            add.TxtJcene.Text = "1000"
+            add.BtnLabAdd.PerformClick()
+            add.BtnSave.PerformClick()
+            Assert.Equal(0.0.ToString("n"), add.TxtJcene.Text)
+            add.Close()
+            list.Close()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
         main.Close()
     End Sub
 
@@ -85,6 +103,7 @@ Public Class ListTests
         list.KlijentiBindingSource.Position = 1
         Dim edit = Opened(Of ClientData)(Sub() list.BtnPromeni.PerformClick())
         edit.TxtNaziv.Text = "Beta plus"
+        list.TxtPoNaziv.Text = "Gama"
         edit.BtnSave.PerformClick()
         list.KlijentiBindingSource.Position = 2
         Answering(Sub() list.BtnDelete.PerformClick(), "Yes")

@@ -110,8 +110,8 @@ Public Class IzvestajChoice
 
 
         For Each rac In Racuns
-            If rac.Rac.transactionType = TT.Sale Then
-                If rac.Rac.invoiceType = IT.Normal Then
+            If rac.Rac.transactionType = TransactionType.Sale Then
+                If rac.Rac.invoiceType = InvoiceType.Normal Then
                     ' A normal sale that references another document is checked against the
                     ' advance receipts from that document's day. The advance's tax is added to
                     ' IzlPDV when the advance itself falls in the range. Here the tax of the
@@ -132,7 +132,7 @@ Public Class IzvestajChoice
                                 If avansList.Count > 0 Then
                                     For Each avrac In avansList
                                         If avrac.Odg.invoiceNumber = rac.Rac.referentDocumentNumber Then
-                                            If avrac.Rac.invoiceType = IT.Advance Then
+                                            If avrac.Rac.invoiceType = InvoiceType.Advance Then
                                                 If avrac.Odg.taxItems.Count > 0 Then
                                                     For Each tax In avrac.Odg.taxItems
                                                         IzlPDV -= tax.amount
@@ -185,7 +185,7 @@ Public Class IzvestajChoice
                         Next
                     End If
 
-                ElseIf rac.Rac.invoiceType = IT.Advance Then
+                ElseIf rac.Rac.invoiceType = InvoiceType.Advance Then
                     ' An advance sale has no item lines in the report. It adds one "Uplata Avansa"
                     ' line with quantity 1 and a total equal to the sum of its payments. Its tax
                     ' is counted only when it has at least one payment.
@@ -224,7 +224,7 @@ Public Class IzvestajChoice
                 ' Every transactionType other than Sale lands here and is treated as a refund.
                 ' Sale receipts whose invoiceType is neither Normal nor Advance add nothing to the
                 ' report.
-                If rac.Rac.invoiceType = IT.Normal Then
+                If rac.Rac.invoiceType = InvoiceType.Normal Then
                     If rac.Rac.items.Count > 0 Then
                         For Each itm In rac.Rac.items
                             Dim Riz As New RacIzvModel
@@ -263,7 +263,7 @@ Public Class IzvestajChoice
 
 
 
-                ElseIf rac.Rac.invoiceType = IT.Advance Or rac.Rac.invoiceType = IT.ProForma Then
+                ElseIf rac.Rac.invoiceType = InvoiceType.Advance Or rac.Rac.invoiceType = InvoiceType.ProForma Then
                     Dim advPays As Double = 0
                     If rac.Rac.payment.Count > 0 Then
                         For Each pay In rac.Rac.payment
@@ -277,7 +277,7 @@ Public Class IzvestajChoice
 
                         Dim Riz As New RacIzvModel
                         Riz.Sifra = " "
-                        If rac.Rac.invoiceType = IT.ProForma Then
+                        If rac.Rac.invoiceType = InvoiceType.ProForma Then
                             Riz.NazivArtikla = "Refundacija uplaćenih predračuna"
                         Else
                             Riz.NazivArtikla = "Refundacija avansa"

@@ -101,8 +101,8 @@ Public Class IzvestajChoice
         For Each Rn As IzvModel In Racuns
             ' Receipts are split into sales and refunds here. Within each, the invoice type
             ' decides whether items or payments are totalled.
-            If Rn.Rac.transactionType = TT.Sale Then
-                If Rn.Rac.invoiceType = IT.Normal Then
+            If Rn.Rac.transactionType = TransactionType.Sale Then
+                If Rn.Rac.invoiceType = InvoiceType.Normal Then
                     'normal ili avansni poreski
                     If Not String.IsNullOrEmpty(Rn.Rac.referentDocumentNumber) AndAlso Not String.IsNullOrEmpty(Rn.Rac.referentDocumentDT) Then
                         'ovo znaci da se radi o konacnom racunu sa avansnim i oduzmemo njegov pdv od ukupnog pdv
@@ -125,7 +125,7 @@ Public Class IzvestajChoice
                                     ' Only a match whose type is Advance has its tax subtracted.
                                     If ChRn.Odg.invoiceNumber = Rn.Rac.referentDocumentNumber Then
                                         'nasli smo avansni koji je povezan sa zakljucnim
-                                        If ChRn.Rac.invoiceType = IT.Advance Then
+                                        If ChRn.Rac.invoiceType = InvoiceType.Advance Then
                                             If ChRn.Odg.taxItems.Count > 0 Then
                                                 For Each Tx As OdgovorModel.TaxItem In ChRn.Odg.taxItems
                                                     PDVUplat = PDVUplat - Tx.amount
@@ -175,7 +175,7 @@ Public Class IzvestajChoice
                         Next
                     End If
 
-                ElseIf Rn.Rac.invoiceType = IT.Advance Then
+                ElseIf Rn.Rac.invoiceType = InvoiceType.Advance Then
                     'uplata avansa ne puni pazar vec tek zakljucni poreski na refund
                     Dim DeltaUplate As Double = 0
                     If Rn.Rac.payment.Count > 0 Then
@@ -216,7 +216,7 @@ Public Class IzvestajChoice
 
             Else
                 ' Every transaction type other than Sale is treated as a refund here.
-                If Rn.Rac.invoiceType = IT.Normal Then
+                If Rn.Rac.invoiceType = InvoiceType.Normal Then
                     'nije prodaja vec neki oblik storna, a tip je normalni dakle u pitanju je obicno storno
                     If Rn.Rac.items.Count > 0 Then
                         For Each Itm As Item In Rn.Rac.items
@@ -252,7 +252,7 @@ Public Class IzvestajChoice
                         Next
                     End If
 
-                ElseIf Rn.Rac.invoiceType = IT.Advance Or Rn.Rac.invoiceType = IT.ProForma Then
+                ElseIf Rn.Rac.invoiceType = InvoiceType.Advance Or Rn.Rac.invoiceType = InvoiceType.ProForma Then
                     'tipa je avansni racun ili proforma
                     Dim DeltaRefund As Double = 0
                     ' Advance and proforma refunds are totalled from their payments, not from
@@ -269,7 +269,7 @@ Public Class IzvestajChoice
                         Next
                         Dim AvJed As New RacIzvModel
                         AvJed.Sifra = " "
-                        If Rn.Rac.invoiceType = IT.ProForma Then
+                        If Rn.Rac.invoiceType = InvoiceType.ProForma Then
                             AvJed.NazivArtikla = "Refundacija uplaćenih predračuna"
                         Else
                             AvJed.NazivArtikla = "Refundacija avansa"

@@ -122,8 +122,8 @@ Public Class Main
     Private Shared Function ToRacunModel(Req As ReqToFisk) As RacunModel
         Dim model As New RacunModel With {
             .dateAndTimeOfIssue = Req.dateAndTimeOfIssue, .cashier = Req.cashier, .buyerId = Req.buyerId,
-            .buyerCostCenterId = Req.buyerCostCenterId, .invoiceType = CType(Req.invoiceType, IT),
-            .transactionType = CType(Req.transactionType, TT), .invoiceNumber = Req.invoiceNumber,
+            .buyerCostCenterId = Req.buyerCostCenterId, .invoiceType = CType(Req.invoiceType, InvoiceType),
+            .transactionType = CType(Req.transactionType, TransactionType), .invoiceNumber = Req.invoiceNumber,
             .referentDocumentNumber = Req.referentDocumentNumber, .referentDocumentDT = Req.referentDocumentDT}
         For Each pay In Req.payment
             model.payment.Add(New PaymentModel With {.amount = pay.amount, .paymentType = pay.paymentType})

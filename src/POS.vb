@@ -3,8 +3,8 @@ Public Class RacunModel
     Public Property cashier As String
     Public Property buyerId As String
     Public Property buyerCostCenterId As String
-    Public Property invoiceType As IT
-    Public Property transactionType As TT
+    Public Property invoiceType As InvoiceType
+    Public Property transactionType As TransactionType
     ''' <summary>
     ''' payment and items start as empty lists, never Nothing, so entries can be added without
     ''' creating the lists.

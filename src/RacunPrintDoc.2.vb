@@ -238,7 +238,7 @@ Public Class RacunPrintDoc
         End If
 
         ' The buyer's optional field prints only for Normal and Copy invoices.
-        If Racun.invoiceType = IT.Normal Or Racun.invoiceType = IT.Copy Then
+        If Racun.invoiceType = InvoiceType.Normal Or Racun.invoiceType = InvoiceType.Copy Then
             If Not String.IsNullOrEmpty(Racun.buyerCostCenterId) Then
                 InitTop += RowHeight
                 e.Graphics.DrawString("Опционо поље купца:", FB, Brushes.Black, STana, InitTop)
@@ -257,7 +257,7 @@ Public Class RacunPrintDoc
 
         ' The ESIR time prints only on advance sales. The value must convert to Date, or the
         ' conversion throws.
-        If Racun.invoiceType = IT.Advance And Racun.transactionType = TT.Sale Then
+        If Racun.invoiceType = InvoiceType.Advance And Racun.transactionType = TransactionType.Sale Then
             If Not String.IsNullOrEmpty(Racun.dateAndTimeOfIssue) Then
                 InitTop += RowHeight
                 Dim EsirDate As Date = Racun.dateAndTimeOfIssue
@@ -495,7 +495,7 @@ Public Class RacunPrintDoc
         InitTop += (QRCode.Height + RowHeight)
 
         ' The buyer signature line appears only on copies of refunds.
-        If Racun.invoiceType = IT.Copy And BillSign = True Then
+        If Racun.invoiceType = InvoiceType.Copy And BillSign = True Then
             InitTop += RowHeight
             InitTop += RowHeight
             InitTop += RowHeight

@@ -43,8 +43,8 @@ Public Class RacunPrintDoc
     Private _center As StringFormat
 
     Private _fr As String
-    Private _tipIT As String
-    Private _tipTT As String
+    Private _invoiceTypeText As String
+    Private _transactionTypeText As String
     Private _frKraj As String
     Private _isFR As Boolean
     Private _isRefund As Boolean
@@ -186,7 +186,7 @@ Public Class RacunPrintDoc
         If _phase = 3 Then
             Dim qrBlockHeight As Integer = QRCode.Height + _fh * 4
             ' A refund copy also has the signature block below the code.
-            If Racun.invoiceType = IT.Copy And _isRefund Then qrBlockHeight += _fh * 6
+            If Racun.invoiceType = InvoiceType.Copy And _isRefund Then qrBlockHeight += _fh * 6
             If line + qrBlockHeight > _pageBottom Then
                 e.HasMorePages = True
                 Return
@@ -208,7 +208,7 @@ Public Class RacunPrintDoc
             line = line + QRCode.Height + _fh
 
             ' The signature line is printed only on copies of refunds.
-            If Racun.invoiceType = IT.Copy And _isRefund Then
+            If Racun.invoiceType = InvoiceType.Copy And _isRefund Then
                 line = line + _fh * 4
                 e.Graphics.DrawString("Потпис купца:_____________________", _f2, Brushes.Black, _leftMargin, line)
                 line = line + _fh * 2
@@ -297,7 +297,7 @@ Public Class RacunPrintDoc
         End If
 
         ' The cost-centre field appears only on Normal and Copy invoices.
-        If Racun.invoiceType = IT.Normal Or Racun.invoiceType = IT.Copy Then
+        If Racun.invoiceType = InvoiceType.Normal Or Racun.invoiceType = InvoiceType.Copy Then
             If Not String.IsNullOrEmpty(Racun.buyerCostCenterId) Then
                 line = line + _fh
                 e.Graphics.DrawString("Опционо поље купца:", _f1, Brushes.Black, _leftMargin, line)
@@ -312,7 +312,7 @@ Public Class RacunPrintDoc
         End If
 
         ' ESIR time is printed only for an advance sale.
-        If Racun.invoiceType = IT.Advance And Racun.transactionType = TT.Sale Then
+        If Racun.invoiceType = InvoiceType.Advance And Racun.transactionType = TransactionType.Sale Then
             If Not String.IsNullOrEmpty(Racun.dateAndTimeOfIssue) Then
                 line = line + _fh
                 Dim d = CDate(Racun.dateAndTimeOfIssue)
@@ -335,7 +335,7 @@ Public Class RacunPrintDoc
         End If
 
         line = line + _fh * 2
-        e.Graphics.DrawString("------------ " & _tipIT & " " & _tipTT & " ------------", _f2, Brushes.Black, _centerMargin, line, _center)
+        e.Graphics.DrawString("------------ " & _invoiceTypeText & " " & _transactionTypeText & " ------------", _f2, Brushes.Black, _centerMargin, line, _center)
 
         line = line + _fh
         e.Graphics.DrawString("АРТИКЛИ", _f1, Brushes.Black, _leftMargin, line)
@@ -638,8 +638,8 @@ Public Class RacunPrintDoc
     ''' </summary>
     Private Sub DeriveInvoiceStrings()
         _fr = "======= ФИСКАЛНИ РАЧУН ======="
-        _tipIT = "ПРОМЕТ"
-        _tipTT = "ПРОДАЈА"
+        _invoiceTypeText = "ПРОМЕТ"
+        _transactionTypeText = "ПРОДАЈА"
         _frKraj = "==== КРАЈ ФИСКАЛНОГ РАЧУНА ===="
         _isFR = True
         _isRefund = False
@@ -649,19 +649,19 @@ Public Class RacunPrintDoc
         Dim chars As Char() = ORacun.invoiceCounterExtension.ToCharArray()
 
         Select Case chars(0)
-            Case "П"c : _fr = "======= ФИСКАЛНИ РАЧУН =======" : _tipIT = "ПРОМЕТ" : _isFR = True
-            Case "А"c : _fr = "======= ФИСКАЛНИ РАЧУН =======" : _tipIT = "АВАНС" : _isFR = True
-            Case "О"c : _fr = "=== ОВО НИЈЕ ФИСКАЛНИ РАЧУН ===" : _tipIT = "ОБУКА" : _isFR = False
-            Case "К"c : _fr = "=== ОВО НИЈЕ ФИСКАЛНИ РАЧУН ===" : _tipIT = "КОПИЈА" : _isFR = False
-            Case "Р"c : _fr = "=== ОВО НИЈЕ ФИСКАЛНИ РАЧУН ===" : _tipIT = "ПРЕДРАЧУН" : _isFR = False
+            Case "П"c : _fr = "======= ФИСКАЛНИ РАЧУН =======" : _invoiceTypeText = "ПРОМЕТ" : _isFR = True
+            Case "А"c : _fr = "======= ФИСКАЛНИ РАЧУН =======" : _invoiceTypeText = "АВАНС" : _isFR = True
+            Case "О"c : _fr = "=== ОВО НИЈЕ ФИСКАЛНИ РАЧУН ===" : _invoiceTypeText = "ОБУКА" : _isFR = False
+            Case "К"c : _fr = "=== ОВО НИЈЕ ФИСКАЛНИ РАЧУН ===" : _invoiceTypeText = "КОПИЈА" : _isFR = False
+            Case "Р"c : _fr = "=== ОВО НИЈЕ ФИСКАЛНИ РАЧУН ===" : _invoiceTypeText = "ПРЕДРАЧУН" : _isFR = False
             Case "Л"c
             Case "М"c
             Case "Н"c
         End Select
 
         Select Case chars(1)
-            Case "П"c : _tipTT = "ПРОДАЈА"
-            Case "Р"c : _tipTT = "РЕФУНДАЦИЈА" : _isRefund = True
+            Case "П"c : _transactionTypeText = "ПРОДАЈА"
+            Case "Р"c : _transactionTypeText = "РЕФУНДАЦИЈА" : _isRefund = True
         End Select
     End Sub
 

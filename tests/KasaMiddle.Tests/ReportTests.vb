@@ -5,15 +5,15 @@ Public Class ReportTests
     ''' <summary>
     ''' Stores an invoice as the program does, with the tax part of each label's gross amount.
     ''' </summary>
-    Private Shared Sub Store(transaction As TT, payment As Integer, ParamArray items() As Item)
-        Dim model As New RacunModel With {.invoiceType = IT.Normal, .transactionType = transaction}
+    Private Shared Sub Store(transaction As TransactionType, payment As Integer, ParamArray items() As Item)
+        Dim model As New RacunModel With {.invoiceType = InvoiceType.Normal, .transactionType = transaction}
         model.items.AddRange(items)
         model.payment.Add(New PaymentModel With {.paymentType = payment, .amount = items.Sum(Function(i) i.totalAmount)})
         Dim rates As New Dictionary(Of String, Double) From {{"Ђ", 20}, {"Е", 10}}
         Dim reply As New OdgovorModel With {.invoiceNumber = "A1B2C3D4-A1B2C3D4-1", .totalAmount = items.Sum(Function(i) i.totalAmount),
             .taxItems = items.GroupBy(Function(i) CStr(i.labels(0))).Select(Function(g) New OdgovorModel.TaxItem With {
                 .label = g.Key, .rate = rates(g.Key), .amount = g.Sum(Function(i) i.totalAmount) * rates(g.Key) / (100 + rates(g.Key))}).ToList()}
-        Call New RacuniTableAdapter().Insert(JsonConvert.SerializeObject(model), JsonConvert.SerializeObject(reply), Date.Now, reply.invoiceNumber, reply.totalAmount, If(transaction = TT.Sale, "ПП", "ПР"), "")
+        Call New RacuniTableAdapter().Insert(JsonConvert.SerializeObject(model), JsonConvert.SerializeObject(reply), Date.Now, reply.invoiceNumber, reply.totalAmount, If(transaction = TransactionType.Sale, "ПП", "ПР"), "")
     End Sub
 
     Private Shared Function Art(name As String, price As Double, quantity As Double, label As String) As Item
@@ -23,9 +23,9 @@ Public Class ReportTests
     <Fact>
     Public Sub TodaysReportAddsUpSalesRefundsPaymentsAndTaxes()
         NewDatabase()
-        Store(TT.Sale, 1, Art("Hleb", 50, 2, "Ђ"))
-        Store(TT.Sale, 2, Art("Hleb", 50, 1, "Ђ"), Art("Mleko", 120, 1, "Е"))
-        Store(TT.Refund, 1, Art("Hleb", 50, 1, "Ђ"))
+        Store(TransactionType.Sale, 1, Art("Hleb", 50, 2, "Ђ"))
+        Store(TransactionType.Sale, 2, Art("Hleb", 50, 1, "Ђ"), Art("Mleko", 120, 1, "Е"))
+        Store(TransactionType.Refund, 1, Art("Hleb", 50, 1, "Ђ"))
         Dim choice As New IzvestajChoice
         choice.Show()
         Pump()
@@ -46,7 +46,7 @@ Public Class ReportTests
     <Fact>
     Public Sub PeriodWithoutInvoicesSaysSo()
         NewDatabase()
-        Store(TT.Sale, 1, Art("Hleb", 50, 2, "Ђ"))
+        Store(TransactionType.Sale, 1, Art("Hleb", 50, 2, "Ђ"))
         Dim choice As New IzvestajChoice
         choice.Show()
         Pump()

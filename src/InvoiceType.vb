@@ -1,12 +1,12 @@
 ''' <summary>
 ''' Explicit values stay fixed if members are reordered.
 ''' </summary>
-Public Enum TT As Integer
+Public Enum TransactionType As Integer
     Sale = 0
     Refund = 1
 End Enum
 
-Public Enum IT As Integer
+Public Enum InvoiceType As Integer
     Normal = 0
     ProForma = 1
     Copy = 2

@@ -5,7 +5,7 @@ Public Class ClientData
     Public Mbr As String = ""
     Public Par As ClientsShow
     Public IsNew As Boolean = True
-    Public Index As Integer = -1
+    Public Id As Integer = -1
     Private Sub ClientData_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If AppSettings.MaximizedWindows Then
             Me.WindowState = FormWindowState.Maximized
@@ -71,9 +71,9 @@ Public Class ClientData
     End Sub
     Private Sub BtnSave_Click(sender As Object, e As EventArgs) Handles BtnSave.Click
         If IsValid() = True Then
-            Par.PromeniKlijenta(Index, TxtNaziv.Text, TxtAdresa.Text, TxtPib.Text, TxtMbr.Text, IsNew)
+            Par.PromeniKlijenta(Id, TxtNaziv.Text, TxtAdresa.Text, TxtPib.Text, TxtMbr.Text, IsNew)
             ' An edit closes after one save. A new entry keeps the dialog open and cleared, with
-            ' Index and IsNew unchanged, so the next save also adds.
+            ' Id and IsNew unchanged, so the next save also adds.
             If Not IsNew Then
                 Me.Close()
             Else

@@ -222,10 +222,9 @@ Public Class ClientsShow
         Dim ClientDataWindow As New ClientData
         ClientDataWindow.Par = Me
         ClientDataWindow.IsNew = False
-        ' Index is the client's ID, not a position in the list, so it still names the same client
-        ' after a filter box or a delete has changed the list before PromeniKlijenta is called.
-        Dim Ind As Integer = KlijentiBindingSource.Current("ID")
-        ClientDataWindow.Index = Ind
+        ' The client's ID, not its position in the list, still names the same client after a
+        ' filter box or a delete has changed the list before PromeniKlijenta is called.
+        ClientDataWindow.Id = KlijentiBindingSource.Current("ID")
 
         If IsDBNull(KlijentiBindingSource.Current(1)) = False Then ClientDataWindow.Naziv = KlijentiBindingSource.Current(1)
         If IsDBNull(KlijentiBindingSource.Current(2)) = False Then ClientDataWindow.Adresa = KlijentiBindingSource.Current(2)

@@ -198,7 +198,7 @@ Public Class DataForm
         End If
 
         If Not IsDBNull(RacuniBindingSource.Current(7)) Then
-            frm.g = RacuniBindingSource.Current(7)
+            frm.JournalText = RacuniBindingSource.Current(7)
 
         End If
 

@@ -1,9 +1,9 @@
 ''' <summary>
-''' Set RacBr and g before showing; Shown reads them once.
+''' Set RacBr and JournalText before showing; Shown reads them once.
 ''' </summary>
 Public Class Journal
     Public RacBr As String
-    Public g As String
+    Public JournalText As String
 
     Private Sub BtnClose_Click(sender As Object, e As EventArgs) Handles BtnClose.Click
         Me.Close()
@@ -20,6 +20,6 @@ Public Class Journal
 
         ' This runs after the translation, so the title ends up as RacBr.
         Me.Text = RacBr
-        RT.Text = g
+        RT.Text = JournalText
     End Sub
 End Class

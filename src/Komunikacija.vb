@@ -196,7 +196,7 @@ Public Class Komunikacija
             client.DefaultRequestHeaders.Add("RequestId", UniqId)
         End If
 
-        Dim jsonstring As String = Pomocnik.CovertToString(model)
+        Dim jsonstring As String = Pomocnik.ConvertToString(model)
 
         Dim content As HttpContent = New StringContent(jsonstring, Encoding.UTF8, "application/json")
 
@@ -363,7 +363,7 @@ Public Class Komunikacija
 
         Dim client As HttpClient = GetRequestAndClientHandler()
 
-        Dim jsonstring As String = Pomocnik.CovertToString(model)
+        Dim jsonstring As String = Pomocnik.ConvertToString(model)
 
         Dim content As HttpContent = New StringContent(jsonstring, Encoding.UTF8, "application/json")
 

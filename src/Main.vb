@@ -112,7 +112,7 @@ Public Class Main
         End If
 
         If Req.reprint <> 1 Then
-            Call New MidlDatabaseDataSetTableAdapters.RacuniTableAdapter().Insert(Pomocnik.CovertToString(model), response, Date.Now,
+            Call New MidlDatabaseDataSetTableAdapters.RacuniTableAdapter().Insert(Pomocnik.ConvertToString(model), response, Date.Now,
                 reply.invoiceNumber, reply.totalAmount, reply.invoiceCounterExtension, reply.journal)
         End If
         If Req.print = 1 Then Print(model, reply, Req)

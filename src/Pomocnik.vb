@@ -4,7 +4,7 @@ Public Class Pomocnik
     ''' <summary>
     ''' The JSON body that Komunikacija posts to the fiscal device.
     ''' </summary>
-    Public Shared Function CovertToString(model As RacunModel) As String
+    Public Shared Function ConvertToString(model As RacunModel) As String
         Return JsonConvert.SerializeObject(model)
     End Function
 End Class

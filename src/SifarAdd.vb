@@ -4,7 +4,7 @@ Imports System.Text.RegularExpressions
 
 ''' <summary>
 ''' Entry form for one product. The caller fills the public fields before showing it, and each save
-''' goes to Par.PromeniArt along with Index and IsNew.
+''' goes to Par.PromeniArt along with Id and IsNew.
 ''' </summary>
 Public Class SifarAdd
     Public Barcode As String = ""
@@ -16,7 +16,7 @@ Public Class SifarAdd
     Public Tarifs As New List(Of String)
     Public Par As SifarShow
     Public IsNew As Boolean = True
-    Public Index As Integer = -1
+    Public Id As Integer = -1
 
     ''' <summary>
     ''' Typed '.' and ',' are both turned into this separator, so CDbl in the current culture can
@@ -211,7 +211,7 @@ Public Class SifarAdd
 
         If IsValid() = True Then
             ' The price is rounded to 2 decimals away from zero, e.g. 2.125 becomes 2.13.
-            Par.PromeniArt(Index, TxtBarkod.Text, TxtNaziv.Text, TxtJmere.Text, Math.Round(CDbl(TxtJcene.Text), 2, MidpointRounding.AwayFromZero), TxtLabels.Text, TxtOpis.Text, IsNew)
+            Par.PromeniArt(Id, TxtBarkod.Text, TxtNaziv.Text, TxtJmere.Text, Math.Round(CDbl(TxtJcene.Text), 2, MidpointRounding.AwayFromZero), TxtLabels.Text, TxtOpis.Text, IsNew)
 
             ' Editing ends the form after one save. A new entry clears the fields so the next
             ' product can be typed at once.

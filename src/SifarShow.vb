@@ -42,7 +42,7 @@ Public Class SifarShow
     End Sub
 
     ''' <summary>
-    ''' An edit hands SifarAdd the current article and its ID as Index, which still names it after a
+    ''' An edit hands SifarAdd the current article and its ID, which still names it after a
     ''' delete has moved the list.
     ''' </summary>
     Private Sub OpenSifarAdd(isNew As Boolean)
@@ -50,7 +50,7 @@ Public Class SifarShow
         If Not isNew Then
             If SifarBindingSource.Count <= 0 Then Exit Sub
             Dim row As DataRowView = SifarBindingSource.Current
-            frm.Index = CInt(row("ID"))
+            frm.Id = CInt(row("ID"))
             frm.Barcode = row("gtin").ToString
             frm.Naziv = row("naziv").ToString
             frm.Jmere = row("jmere").ToString

@@ -30,9 +30,9 @@ Public Class RacunPrintDoc
     ''' </summary>
     Private _phase2Step As Integer = 0
 
-    Private _f1 As Font
-    Private _f2 As Font
-    Private _fh As Integer
+    Private _smallFont As Font
+    Private _largeFont As Font
+    Private _lineHeight As Integer
 
     Private _leftMargin As Integer
     Private _centerMargin As Integer
@@ -63,10 +63,10 @@ Public Class RacunPrintDoc
 
         ' ── Setup fonts / margins / helpers ───────────────────────────────────
 
-        _f1 = New Font("Arial", 8, FontStyle.Regular)
-        _f2 = New Font("Arial", 10, FontStyle.Regular)
-        ' Line spacing everywhere follows the larger font _f2, even for rows drawn in _f1.
-        _fh = _f2.Height
+        _smallFont = New Font("Arial", 8, FontStyle.Regular)
+        _largeFont = New Font("Arial", 10, FontStyle.Regular)
+        ' Line spacing everywhere follows _largeFont, even for rows drawn in _smallFont.
+        _lineHeight = _largeFont.Height
         _leftMargin = 0
         ' PaperSize.Width is in hundredths of an inch. Assigning Double results to Integer rounds
         ' them. Width 280 gives centre 125, right 245, quantity column 185.
@@ -77,12 +77,12 @@ Public Class RacunPrintDoc
         ' Narrow rolls (under 240) get smaller fonts and a right margin at the paper edge. Width
         ' 220 gives centre 105 and right 220.
         If DefaultPageSettings.PaperSize.Width < 240 Then
-            _f1 = New Font("Arial", 7, FontStyle.Regular)
-            _f2 = New Font("Arial", 8, FontStyle.Regular)
+            _smallFont = New Font("Arial", 7, FontStyle.Regular)
+            _largeFont = New Font("Arial", 8, FontStyle.Regular)
             _centerMargin = DefaultPageSettings.PaperSize.Width / 2 - 5
             _rightMargin = DefaultPageSettings.PaperSize.Width
             _kolMargin = _centerMargin + (_rightMargin - _centerMargin) / 2 - 5
-            _fh = _f2.Height
+            _lineHeight = _largeFont.Height
         End If
 
         ' Wide paper (over 400) prints in a band inset 250 from each side. Width 800 gives left
@@ -92,11 +92,11 @@ Public Class RacunPrintDoc
             _centerMargin = DefaultPageSettings.PaperSize.Width / 2
             _rightMargin = DefaultPageSettings.PaperSize.Width - 250
             _kolMargin = _centerMargin + (_rightMargin - _centerMargin) / 2 - 10
-            _fh = _f2.Height
+            _lineHeight = _largeFont.Height
         End If
 
         ' Leave two line-heights at the bottom of every page as padding
-        _pageBottom = e.MarginBounds.Bottom - _fh * 2
+        _pageBottom = e.MarginBounds.Bottom - _lineHeight * 2
 
         _right = New StringFormat
         _right.Alignment = StringAlignment.Far
@@ -120,26 +120,26 @@ Public Class RacunPrintDoc
             Do While _itemIndex < Racun.items.Count
                 Dim curItem = Racun.items(_itemIndex)
 
-                Dim concat1 = curItem.name & " ("
+                Dim itemText = curItem.name & " ("
                 For Each l In curItem.labels
-                    concat1 += " " & l
+                    itemText += " " & l
                 Next
-                concat1 += " )"
+                itemText += " )"
 
                 Dim colWidth As Single = _centerMargin - _leftMargin - 5
                 Dim itemWidth As Single = _rightMargin - _leftMargin
-                Dim stringSize = e.Graphics.MeasureString(concat1, _f1)
+                Dim stringSize = e.Graphics.MeasureString(itemText, _smallFont)
                 Dim itemHeight As Integer
                 ' Names of 17 characters or fewer always stay on one line, even when wider than
                 ' the name column. Longer names that do not fit wrap across the full width, and
                 ' the price, quantity and total go on a separate line below the name.
-                If stringSize.Width <= colWidth OrElse concat1.Length <= 17 Then
-                    itemHeight = _fh
+                If stringSize.Width <= colWidth OrElse itemText.Length <= 17 Then
+                    itemHeight = _lineHeight
                 Else
                     Dim measureRect = New RectangleF(_leftMargin, 0, itemWidth, 1000)
-                    ' Height of a wrapped row is the wrapped name's height plus one _fh for the
+                    ' Height of a wrapped row is the wrapped name's height plus one _lineHeight for the
                     ' numbers line. The 1000 height is only an open-ended box for measuring.
-                    itemHeight = CInt(e.Graphics.MeasureString(concat1, _f1, measureRect.Size).Height) + _fh
+                    itemHeight = CInt(e.Graphics.MeasureString(itemText, _smallFont, measureRect.Size).Height) + _lineHeight
                 End If
 
                 ' On overflow this returns without advancing _itemIndex, so the same item is
@@ -149,22 +149,22 @@ Public Class RacunPrintDoc
                     Return
                 End If
 
-                ' DrawString positions text by its top edge, so every row moves down one _fh
+                ' DrawString positions text by its top edge, so every row moves down one _lineHeight
                 ' before drawing.
-                line = line + _fh
-                If stringSize.Width <= colWidth OrElse concat1.Length <= 17 Then
-                    e.Graphics.DrawString(concat1, _f1, Brushes.Black, _leftMargin, line)
-                    e.Graphics.DrawString(curItem.unitPrice.ToString("n"), _f1, Brushes.Black, _centerMargin, line, _center)
-                    e.Graphics.DrawString(curItem.quantity.ToString("n"), _f1, Brushes.Black, _kolMargin, line, _center)
-                    e.Graphics.DrawString(If(_isRefund, "-", "") & curItem.totalAmount.ToString("n"), _f1, Brushes.Black, _rightMargin, line, _right)
+                line = line + _lineHeight
+                If stringSize.Width <= colWidth OrElse itemText.Length <= 17 Then
+                    e.Graphics.DrawString(itemText, _smallFont, Brushes.Black, _leftMargin, line)
+                    e.Graphics.DrawString(curItem.unitPrice.ToString("n"), _smallFont, Brushes.Black, _centerMargin, line, _center)
+                    e.Graphics.DrawString(curItem.quantity.ToString("n"), _smallFont, Brushes.Black, _kolMargin, line, _center)
+                    e.Graphics.DrawString(If(_isRefund, "-", "") & curItem.totalAmount.ToString("n"), _smallFont, Brushes.Black, _rightMargin, line, _right)
                 Else
                     Dim rect = New RectangleF(_leftMargin, line, itemWidth, 1000)
-                    e.Graphics.DrawString(concat1, _f1, Brushes.Black, rect)
-                    Dim size = e.Graphics.MeasureString(concat1, _f1, rect.Size)
+                    e.Graphics.DrawString(itemText, _smallFont, Brushes.Black, rect)
+                    Dim size = e.Graphics.MeasureString(itemText, _smallFont, rect.Size)
                     line = line + CInt(size.Height)
-                    e.Graphics.DrawString(curItem.unitPrice.ToString("n"), _f1, Brushes.Black, _centerMargin, line, _center)
-                    e.Graphics.DrawString(curItem.quantity.ToString("n"), _f1, Brushes.Black, _kolMargin, line, _center)
-                    e.Graphics.DrawString(If(_isRefund, "-", "") & curItem.totalAmount.ToString("n"), _f1, Brushes.Black, _rightMargin, line, _right)
+                    e.Graphics.DrawString(curItem.unitPrice.ToString("n"), _smallFont, Brushes.Black, _centerMargin, line, _center)
+                    e.Graphics.DrawString(curItem.quantity.ToString("n"), _smallFont, Brushes.Black, _kolMargin, line, _center)
+                    e.Graphics.DrawString(If(_isRefund, "-", "") & curItem.totalAmount.ToString("n"), _smallFont, Brushes.Black, _rightMargin, line, _right)
                 End If
 
                 _itemIndex += 1
@@ -184,16 +184,16 @@ Public Class RacunPrintDoc
 
         ' ── Phase 3: QR code + facility identity block ────────────────────────
         If _phase = 3 Then
-            Dim qrBlockHeight As Integer = QRCode.Height + _fh * 4
+            Dim qrBlockHeight As Integer = QRCode.Height + _lineHeight * 4
             ' A refund copy also has the signature block below the code.
-            If Racun.invoiceType = InvoiceType.Copy And _isRefund Then qrBlockHeight += _fh * 6
+            If Racun.invoiceType = InvoiceType.Copy And _isRefund Then qrBlockHeight += _lineHeight * 6
             If line + qrBlockHeight > _pageBottom Then
                 e.HasMorePages = True
                 Return
             End If
 
 
-            line = line + _fh
+            line = line + _lineHeight
             Dim qrX As Integer
             If DefaultPageSettings.PaperSize.Width < 240 Then
                 qrX = -8
@@ -205,27 +205,27 @@ Public Class RacunPrintDoc
                 qrX = (_rightMargin - QRCode.Width) / 2
             End If
             e.Graphics.DrawImage(QRCode, qrX, line)
-            line = line + QRCode.Height + _fh
+            line = line + QRCode.Height + _lineHeight
 
             ' The signature line is printed only on copies of refunds.
             If Racun.invoiceType = InvoiceType.Copy And _isRefund Then
-                line = line + _fh * 4
-                e.Graphics.DrawString("Потпис купца:_____________________", _f2, Brushes.Black, _leftMargin, line)
-                line = line + _fh * 2
+                line = line + _lineHeight * 4
+                e.Graphics.DrawString("Потпис купца:_____________________", _largeFont, Brushes.Black, _leftMargin, line)
+                line = line + _lineHeight * 2
             End If
 
 
             ' Fiscal receipts close with the end banner. Non-fiscal ones repeat the "not a fiscal
             ' receipt" heading.
             If _isFR Then
-                e.Graphics.DrawString(_frKraj, _f2, Brushes.Black, _centerMargin, line, _center)
+                e.Graphics.DrawString(_frKraj, _largeFont, Brushes.Black, _centerMargin, line, _center)
             Else
-                e.Graphics.DrawString(_fr, _f2, Brushes.Black, _centerMargin, line, _center)
+                e.Graphics.DrawString(_fr, _largeFont, Brushes.Black, _centerMargin, line, _center)
             End If
 
-            line = line + _fh * 2
-            e.Graphics.DrawString("-------------------------------------------------------", _f2, Brushes.Black, _centerMargin, line, _center)
-            line = line + _fh
+            line = line + _lineHeight * 2
+            e.Graphics.DrawString("-------------------------------------------------------", _largeFont, Brushes.Black, _centerMargin, line, _center)
+            line = line + _lineHeight
             _phase = 4
 
         End If
@@ -242,9 +242,9 @@ Public Class RacunPrintDoc
                 If Not String.IsNullOrWhiteSpace(_client.Adresa) Then numLines += 1
                 If Not String.IsNullOrWhiteSpace(_client.Mbr) Then numLines += 1
 
-                ' Each client row takes _f2.Height + 2. For example, heading, name, PIB and
-                ' address make 4 rows, or 4 × (_f2.Height + 2).
-                Dim blockHeight As Integer = numLines * (_f2.Height + 2)
+                ' Each client row takes _largeFont.Height + 2. For example, heading, name, PIB and
+                ' address make 4 rows, or 4 × (_largeFont.Height + 2).
+                Dim blockHeight As Integer = numLines * (_largeFont.Height + 2)
 
                 If line + blockHeight > _pageBottom Then
                     e.HasMorePages = True
@@ -268,86 +268,86 @@ Public Class RacunPrintDoc
     End Sub
 
     Private Function DrawHeader(e As System.Drawing.Printing.PrintPageEventArgs, line As Integer) As Integer
-        e.Graphics.DrawString(_fr, _f2, Brushes.Black, _centerMargin, line, _center)
-        line = line + _fh * 2
+        e.Graphics.DrawString(_fr, _largeFont, Brushes.Black, _centerMargin, line, _center)
+        line = line + _lineHeight * 2
 
-        e.Graphics.DrawString(ORacun.tin, _f1, Brushes.Black, _centerMargin, line, _center)
-        line = line + _fh
+        e.Graphics.DrawString(ORacun.tin, _smallFont, Brushes.Black, _centerMargin, line, _center)
+        line = line + _lineHeight
 
         line = DrawWrappedCentered(e, ORacun.businessName, line)
 
         line = DrawWrappedCentered(e, ORacun.locationName, line)
 
-        e.Graphics.DrawString(ORacun.address, _f1, Brushes.Black, _centerMargin, line, _center)
-        line = line + _fh
+        e.Graphics.DrawString(ORacun.address, _smallFont, Brushes.Black, _centerMargin, line, _center)
+        line = line + _lineHeight
 
-        e.Graphics.DrawString(ORacun.district, _f1, Brushes.Black, _centerMargin, line, _center)
+        e.Graphics.DrawString(ORacun.district, _smallFont, Brushes.Black, _centerMargin, line, _center)
 
         If Not String.IsNullOrEmpty(Racun.cashier) Then
-            line = line + _fh
-            e.Graphics.DrawString("Касир:", _f1, Brushes.Black, _leftMargin, line)
-            e.Graphics.DrawString(Racun.cashier, _f1, Brushes.Black, _rightMargin, line, _right)
+            line = line + _lineHeight
+            e.Graphics.DrawString("Касир:", _smallFont, Brushes.Black, _leftMargin, line)
+            e.Graphics.DrawString(Racun.cashier, _smallFont, Brushes.Black, _rightMargin, line, _right)
         End If
 
         ' A buyerId of a single space counts as absent.
         If Not String.IsNullOrEmpty(Racun.buyerId) AndAlso Racun.buyerId <> " " Then
-            line = line + _fh
-            e.Graphics.DrawString("ИД купца:", _f1, Brushes.Black, _leftMargin, line)
-            e.Graphics.DrawString(Racun.buyerId, _f1, Brushes.Black, _rightMargin, line, _right)
+            line = line + _lineHeight
+            e.Graphics.DrawString("ИД купца:", _smallFont, Brushes.Black, _leftMargin, line)
+            e.Graphics.DrawString(Racun.buyerId, _smallFont, Brushes.Black, _rightMargin, line, _right)
         End If
 
         ' The cost-centre field appears only on Normal and Copy invoices.
         If Racun.invoiceType = InvoiceType.Normal Or Racun.invoiceType = InvoiceType.Copy Then
             If Not String.IsNullOrEmpty(Racun.buyerCostCenterId) Then
-                line = line + _fh
-                e.Graphics.DrawString("Опционо поље купца:", _f1, Brushes.Black, _leftMargin, line)
-                e.Graphics.DrawString(Racun.buyerCostCenterId, _f1, Brushes.Black, _rightMargin, line, _right)
+                line = line + _lineHeight
+                e.Graphics.DrawString("Опционо поље купца:", _smallFont, Brushes.Black, _leftMargin, line)
+                e.Graphics.DrawString(Racun.buyerCostCenterId, _smallFont, Brushes.Black, _rightMargin, line, _right)
             End If
         End If
 
         If Not String.IsNullOrEmpty(Racun.invoiceNumber) Then
-            line = line + _fh
-            e.Graphics.DrawString("ЕСИР број:", _f1, Brushes.Black, _leftMargin, line)
-            e.Graphics.DrawString(Racun.invoiceNumber, _f1, Brushes.Black, _rightMargin, line, _right)
+            line = line + _lineHeight
+            e.Graphics.DrawString("ЕСИР број:", _smallFont, Brushes.Black, _leftMargin, line)
+            e.Graphics.DrawString(Racun.invoiceNumber, _smallFont, Brushes.Black, _rightMargin, line, _right)
         End If
 
         ' ESIR time is printed only for an advance sale.
         If Racun.invoiceType = InvoiceType.Advance And Racun.transactionType = TransactionType.Sale Then
             If Not String.IsNullOrEmpty(Racun.dateAndTimeOfIssue) Then
-                line = line + _fh
+                line = line + _lineHeight
                 Dim d = CDate(Racun.dateAndTimeOfIssue)
-                e.Graphics.DrawString("ЕСИР време:", _f1, Brushes.Black, _leftMargin, line)
-                e.Graphics.DrawString(d.ToString("dd/MM/yyyy HH:mm:ss"), _f1, Brushes.Black, _rightMargin, line, _right)
+                e.Graphics.DrawString("ЕСИР време:", _smallFont, Brushes.Black, _leftMargin, line)
+                e.Graphics.DrawString(d.ToString("dd/MM/yyyy HH:mm:ss"), _smallFont, Brushes.Black, _rightMargin, line, _right)
             End If
         End If
 
         If Not String.IsNullOrEmpty(Racun.referentDocumentNumber) AndAlso Racun.referentDocumentNumber <> "" Then
-            line = line + _fh
-            e.Graphics.DrawString("Реф. број :", _f1, Brushes.Black, _leftMargin, line)
-            e.Graphics.DrawString(Racun.referentDocumentNumber, _f1, Brushes.Black, _rightMargin, line, _right)
+            line = line + _lineHeight
+            e.Graphics.DrawString("Реф. број :", _smallFont, Brushes.Black, _leftMargin, line)
+            e.Graphics.DrawString(Racun.referentDocumentNumber, _smallFont, Brushes.Black, _rightMargin, line, _right)
 
-            line = line + _fh
+            line = line + _lineHeight
             ' When a reference number is present, referentDocumentDT must be convertible by CDate
             ' under the current culture, or printing throws.
             Dim d = CDate(Racun.referentDocumentDT)
-            e.Graphics.DrawString("Реф. ДТ:", _f1, Brushes.Black, _leftMargin, line)
-            e.Graphics.DrawString(d.ToString("dd/MM/yyyy HH:mm:ss"), _f1, Brushes.Black, _rightMargin, line, _right)
+            e.Graphics.DrawString("Реф. ДТ:", _smallFont, Brushes.Black, _leftMargin, line)
+            e.Graphics.DrawString(d.ToString("dd/MM/yyyy HH:mm:ss"), _smallFont, Brushes.Black, _rightMargin, line, _right)
         End If
 
-        line = line + _fh * 2
-        e.Graphics.DrawString("------------ " & _invoiceTypeText & " " & _transactionTypeText & " ------------", _f2, Brushes.Black, _centerMargin, line, _center)
+        line = line + _lineHeight * 2
+        e.Graphics.DrawString("------------ " & _invoiceTypeText & " " & _transactionTypeText & " ------------", _largeFont, Brushes.Black, _centerMargin, line, _center)
 
-        line = line + _fh
-        e.Graphics.DrawString("АРТИКЛИ", _f1, Brushes.Black, _leftMargin, line)
+        line = line + _lineHeight
+        e.Graphics.DrawString("АРТИКЛИ", _smallFont, Brushes.Black, _leftMargin, line)
 
-        line = line + _fh
-        e.Graphics.DrawString("======================================", _f1, Brushes.Black, _centerMargin, line, _center)
+        line = line + _lineHeight
+        e.Graphics.DrawString("======================================", _smallFont, Brushes.Black, _centerMargin, line, _center)
 
-        line = line + _fh
-        e.Graphics.DrawString("НАЗИВ", _f1, Brushes.Black, _leftMargin, line)
-        e.Graphics.DrawString("ЦЕНА", _f1, Brushes.Black, _centerMargin, line, _center)
-        e.Graphics.DrawString("КОЛ", _f1, Brushes.Black, _kolMargin, line, _center)
-        e.Graphics.DrawString("УКУПНО", _f1, Brushes.Black, _rightMargin, line, _right)
+        line = line + _lineHeight
+        e.Graphics.DrawString("НАЗИВ", _smallFont, Brushes.Black, _leftMargin, line)
+        e.Graphics.DrawString("ЦЕНА", _smallFont, Brushes.Black, _centerMargin, line, _center)
+        e.Graphics.DrawString("КОЛ", _smallFont, Brushes.Black, _kolMargin, line, _center)
+        e.Graphics.DrawString("УКУПНО", _smallFont, Brushes.Black, _rightMargin, line, _right)
 
         Return line
     End Function
@@ -361,30 +361,30 @@ Public Class RacunPrintDoc
 
         ' ── Step 0: Укупан износ + Уплаћен аванс ─────────────────────────────
         If _phase2Step = 0 Then
-            If line + _fh * 2 > _pageBottom Then
+            If line + _lineHeight * 2 > _pageBottom Then
                 e.HasMorePages = True
                 Return line
             End If
 
-            line = line + _fh
-            e.Graphics.DrawString("----------------------------------------", _f1, Brushes.Black, _leftMargin, line)
+            line = line + _lineHeight
+            e.Graphics.DrawString("----------------------------------------", _smallFont, Brushes.Black, _leftMargin, line)
 
-            line = line + _fh
+            line = line + _lineHeight
             Dim total = 0.0
             ' The total is the sum of the item totals, not a figure taken from ORacun.
             For Each item In Racun.items
                 total += item.totalAmount
             Next
             If _isRefund Then
-                e.Graphics.DrawString("Укупна рефундација:", _f1, Brushes.Black, _leftMargin, line)
-                e.Graphics.DrawString("-" & total.ToString("n"), _f1, Brushes.Black, _centerMargin, line, _center)
+                e.Graphics.DrawString("Укупна рефундација:", _smallFont, Brushes.Black, _leftMargin, line)
+                e.Graphics.DrawString("-" & total.ToString("n"), _smallFont, Brushes.Black, _centerMargin, line, _center)
             Else
-                e.Graphics.DrawString("Укупан износ:", _f1, Brushes.Black, _leftMargin, line)
-                e.Graphics.DrawString(total.ToString("n"), _f1, Brushes.Black, _centerMargin, line, _center)
+                e.Graphics.DrawString("Укупан износ:", _smallFont, Brushes.Black, _leftMargin, line)
+                e.Graphics.DrawString(total.ToString("n"), _smallFont, Brushes.Black, _centerMargin, line, _center)
             End If
 
             If FromAvans > 0 Then
-                line = line + _fh
+                line = line + _lineHeight
                 ' The position is advanced before this check, so the comparison tests the top of
                 ' the advance row. When the row overflows, the total is already on this page and
                 ' only the advance line moves on.
@@ -393,8 +393,8 @@ Public Class RacunPrintDoc
                     e.HasMorePages = True
                     Return line
                 End If
-                e.Graphics.DrawString("Уплаћен аванс:", _f1, Brushes.Black, _leftMargin, line)
-                e.Graphics.DrawString(FromAvans.ToString("n"), _f1, Brushes.Black, _centerMargin, line, _center)
+                e.Graphics.DrawString("Уплаћен аванс:", _smallFont, Brushes.Black, _leftMargin, line)
+                e.Graphics.DrawString(FromAvans.ToString("n"), _smallFont, Brushes.Black, _centerMargin, line, _center)
             End If
 
             _phase2Step = 2
@@ -402,24 +402,24 @@ Public Class RacunPrintDoc
 
         ' ── Step 1: Уплаћен аванс moved to the next page ──────────────────────
         If _phase2Step = 1 Then
-            If line + _fh > _pageBottom Then
+            If line + _lineHeight > _pageBottom Then
                 e.HasMorePages = True
                 Return line
             End If
-            line = line + _fh
-            e.Graphics.DrawString("Уплаћен аванс:", _f1, Brushes.Black, _leftMargin, line)
-            e.Graphics.DrawString(FromAvans.ToString("n"), _f1, Brushes.Black, _centerMargin, line, _center)
+            line = line + _lineHeight
+            e.Graphics.DrawString("Уплаћен аванс:", _smallFont, Brushes.Black, _leftMargin, line)
+            e.Graphics.DrawString(FromAvans.ToString("n"), _smallFont, Brushes.Black, _centerMargin, line, _center)
             _phase2Step = 2
         End If
 
         ' ── Step 2: payment rows — one per page if needed ───────────────────────────
         If _phase2Step = 2 Then
             Do While _payIndex < Racun.payment.Count
-                If line + _fh > _pageBottom Then
+                If line + _lineHeight > _pageBottom Then
                     e.HasMorePages = True
                     Return line
                 End If
-                line = line + _fh
+                line = line + _lineHeight
                 Dim s = "Готовина"
                 ' Codes 0 to 6 have labels. Any other code prints as Готовина, the value set
                 ' above.
@@ -439,11 +439,11 @@ Public Class RacunPrintDoc
                     Case 6
                         s = "Инстант плаћ."
                 End Select
-                e.Graphics.DrawString(s, _f1, Brushes.Black, _leftMargin, line)
+                e.Graphics.DrawString(s, _smallFont, Brushes.Black, _leftMargin, line)
                 If _isRefund Then
-                    e.Graphics.DrawString("-" & Racun.payment(_payIndex).amount.ToString("n"), _f1, Brushes.Black, _centerMargin, line, _center)
+                    e.Graphics.DrawString("-" & Racun.payment(_payIndex).amount.ToString("n"), _smallFont, Brushes.Black, _centerMargin, line, _center)
                 Else
-                    e.Graphics.DrawString(Racun.payment(_payIndex).amount.ToString("n"), _f1, Brushes.Black, _centerMargin, line, _center)
+                    e.Graphics.DrawString(Racun.payment(_payIndex).amount.ToString("n"), _smallFont, Brushes.Black, _centerMargin, line, _center)
                 End If
 
                 _payIndex += 1
@@ -456,17 +456,17 @@ Public Class RacunPrintDoc
             If CashBack > 0 Then
                 ' Cash-back needs three lines. The step stays 3 so the whole block retries on the
                 ' next page.
-                If line + _fh * 3 > _pageBottom Then
+                If line + _lineHeight * 3 > _pageBottom Then
                     _phase2Step = 3
                     e.HasMorePages = True
                     Return line
                 End If
-                line = line + _fh
-                e.Graphics.DrawString("----------------------------------------", _f1, Brushes.Black, _leftMargin, line)
-                line = line + _fh
-                e.Graphics.DrawString("Повраћај:", _f1, Brushes.Black, _leftMargin, line)
-                e.Graphics.DrawString(CashBack.ToString("n"), _f1, Brushes.Black, _centerMargin, line, _center)
-                line = line + _fh
+                line = line + _lineHeight
+                e.Graphics.DrawString("----------------------------------------", _smallFont, Brushes.Black, _leftMargin, line)
+                line = line + _lineHeight
+                e.Graphics.DrawString("Повраћај:", _smallFont, Brushes.Black, _leftMargin, line)
+                e.Graphics.DrawString(CashBack.ToString("n"), _smallFont, Brushes.Black, _centerMargin, line, _center)
+                line = line + _lineHeight
             End If
 
             _phase2Step = 4
@@ -474,33 +474,33 @@ Public Class RacunPrintDoc
 
         ' ── Step 4: tax table header ──────────────────────────────────────────
         If _phase2Step = 4 Then
-            If line + _fh * 3 > _pageBottom Then
+            If line + _lineHeight * 3 > _pageBottom Then
                 e.HasMorePages = True
                 Return line
             End If
-            line = line + _fh
-            e.Graphics.DrawString("======================================", _f1, Brushes.Black, _centerMargin, line, _center)
+            line = line + _lineHeight
+            e.Graphics.DrawString("======================================", _smallFont, Brushes.Black, _centerMargin, line, _center)
             ' When the notice does not fit, the step stays 4, so the next page draws the separator
             ' above it again.
             If Not _isFR Then
 
-                If line + _fh * 3 > _pageBottom Then
+                If line + _lineHeight * 3 > _pageBottom Then
                     _phase2Step = 4
                     e.HasMorePages = True
                     Return line
                 End If
 
-                line = line + _fh * 2
-                e.Graphics.DrawString("ОВО НИЈЕ ФИСКАЛНИ РАЧУН", _f2, Brushes.Black, _centerMargin, line, _center)
-                line = line + _fh * 2
-                e.Graphics.DrawString("======================================", _f1, Brushes.Black, _centerMargin, line, _center)
+                line = line + _lineHeight * 2
+                e.Graphics.DrawString("ОВО НИЈЕ ФИСКАЛНИ РАЧУН", _largeFont, Brushes.Black, _centerMargin, line, _center)
+                line = line + _lineHeight * 2
+                e.Graphics.DrawString("======================================", _smallFont, Brushes.Black, _centerMargin, line, _center)
             End If
 
-            line = line + _fh
-            e.Graphics.DrawString("Ознака", _f1, Brushes.Black, _leftMargin, line)
-            e.Graphics.DrawString("Име", _f1, Brushes.Black, _centerMargin, line, _center)
-            e.Graphics.DrawString("Стопа", _f1, Brushes.Black, _kolMargin, line, _center)
-            e.Graphics.DrawString("Порез", _f1, Brushes.Black, _rightMargin, line, _right)
+            line = line + _lineHeight
+            e.Graphics.DrawString("Ознака", _smallFont, Brushes.Black, _leftMargin, line)
+            e.Graphics.DrawString("Име", _smallFont, Brushes.Black, _centerMargin, line, _center)
+            e.Graphics.DrawString("Стопа", _smallFont, Brushes.Black, _kolMargin, line, _center)
+            e.Graphics.DrawString("Порез", _smallFont, Brushes.Black, _rightMargin, line, _right)
             _phase2Step = 5
         End If
 
@@ -516,69 +516,69 @@ Public Class RacunPrintDoc
 
             ' Render tax rows — one per page if necessary
             Do While _taxIndex < ORacun.taxItems.Count
-                If line + _fh > _pageBottom Then
+                If line + _lineHeight > _pageBottom Then
                     e.HasMorePages = True
                     Return line
                 End If
-                line = line + _fh
-                e.Graphics.DrawString(ORacun.taxItems(_taxIndex).label, _f1, Brushes.Black, _leftMargin, line)
-                e.Graphics.DrawString(ORacun.taxItems(_taxIndex).categoryName, _f1, Brushes.Black, _centerMargin, line, _center)
-                e.Graphics.DrawString(ORacun.taxItems(_taxIndex).rate.ToString("n") & "%", _f1, Brushes.Black, _kolMargin, line, _center)
+                line = line + _lineHeight
+                e.Graphics.DrawString(ORacun.taxItems(_taxIndex).label, _smallFont, Brushes.Black, _leftMargin, line)
+                e.Graphics.DrawString(ORacun.taxItems(_taxIndex).categoryName, _smallFont, Brushes.Black, _centerMargin, line, _center)
+                e.Graphics.DrawString(ORacun.taxItems(_taxIndex).rate.ToString("n") & "%", _smallFont, Brushes.Black, _kolMargin, line, _center)
                 If _isRefund Then
-                    e.Graphics.DrawString("-" & ORacun.taxItems(_taxIndex).amount.ToString("n"), _f1, Brushes.Black, _rightMargin, line, _right)
+                    e.Graphics.DrawString("-" & ORacun.taxItems(_taxIndex).amount.ToString("n"), _smallFont, Brushes.Black, _rightMargin, line, _right)
                 Else
-                    e.Graphics.DrawString(ORacun.taxItems(_taxIndex).amount.ToString("n"), _f1, Brushes.Black, _rightMargin, line, _right)
+                    e.Graphics.DrawString(ORacun.taxItems(_taxIndex).amount.ToString("n"), _smallFont, Brushes.Black, _rightMargin, line, _right)
                 End If
                 _taxIndex += 1
             Loop
 
             ' All tax rows done — check space for total. The step stays 5, so the next page
             ' prints the total before the footer.
-            If line + _fh * 3 > _pageBottom Then
+            If line + _lineHeight * 3 > _pageBottom Then
                 _phase2Step = 5
                 e.HasMorePages = True
                 Return line
             End If
 
-            line = line + _fh
-            e.Graphics.DrawString("----------------------------------------", _f1, Brushes.Black, _leftMargin, line)
-            line = line + _fh
-            e.Graphics.DrawString("Укупан порез:", _f1, Brushes.Black, _leftMargin, line)
+            line = line + _lineHeight
+            e.Graphics.DrawString("----------------------------------------", _smallFont, Brushes.Black, _leftMargin, line)
+            line = line + _lineHeight
+            e.Graphics.DrawString("Укупан порез:", _smallFont, Brushes.Black, _leftMargin, line)
             If _isRefund Then
-                e.Graphics.DrawString("-" & totalTax.ToString("n"), _f1, Brushes.Black, _centerMargin, line, _center)
+                e.Graphics.DrawString("-" & totalTax.ToString("n"), _smallFont, Brushes.Black, _centerMargin, line, _center)
             Else
-                e.Graphics.DrawString(totalTax.ToString("n"), _f1, Brushes.Black, _centerMargin, line, _center)
+                e.Graphics.DrawString(totalTax.ToString("n"), _smallFont, Brushes.Black, _centerMargin, line, _center)
             End If
             _phase2Step = 6
         End If
 
         ' ── Step 6: ПФР footer ────────────────────────────────────────────────
         If _phase2Step = 6 Then
-            If line + _fh * 4 > _pageBottom Then
+            If line + _lineHeight * 4 > _pageBottom Then
                 e.HasMorePages = True
                 Return line
             End If
 
-            line = line + _fh
+            line = line + _lineHeight
 
-            e.Graphics.DrawString("======================================", _f1, Brushes.Black, _centerMargin, line, _center)
-            line = line + _fh
+            e.Graphics.DrawString("======================================", _smallFont, Brushes.Black, _centerMargin, line, _center)
+            line = line + _lineHeight
 
-            e.Graphics.DrawString("ПФР време:", _f1, Brushes.Black, _leftMargin, line)
+            e.Graphics.DrawString("ПФР време:", _smallFont, Brushes.Black, _leftMargin, line)
             ' sdcDateTime must be convertible by CDate, or the footer throws.
             Dim d = CDate(ORacun.sdcDateTime)
-            e.Graphics.DrawString(d.ToString("dd/MM/yyyy HH:mm:ss"), _f1, Brushes.Black, _rightMargin, line, _right)
+            e.Graphics.DrawString(d.ToString("dd/MM/yyyy HH:mm:ss"), _smallFont, Brushes.Black, _rightMargin, line, _right)
 
-            line = line + _fh
-            e.Graphics.DrawString("ПФР бр. рачуна:", _f1, Brushes.Black, _leftMargin, line)
-            e.Graphics.DrawString(ORacun.invoiceNumber, _f1, Brushes.Black, _rightMargin, line, _right)
+            line = line + _lineHeight
+            e.Graphics.DrawString("ПФР бр. рачуна:", _smallFont, Brushes.Black, _leftMargin, line)
+            e.Graphics.DrawString(ORacun.invoiceNumber, _smallFont, Brushes.Black, _rightMargin, line, _right)
 
-            line = line + _fh
-            e.Graphics.DrawString("Бројач рачуна:", _f1, Brushes.Black, _leftMargin, line)
-            e.Graphics.DrawString(ORacun.invoiceCounter, _f1, Brushes.Black, _rightMargin, line, _right)
+            line = line + _lineHeight
+            e.Graphics.DrawString("Бројач рачуна:", _smallFont, Brushes.Black, _leftMargin, line)
+            e.Graphics.DrawString(ORacun.invoiceCounter, _smallFont, Brushes.Black, _rightMargin, line, _right)
 
-            line = line + _fh
-            e.Graphics.DrawString("======================================", _f1, Brushes.Black, _centerMargin, line, _center)
+            line = line + _lineHeight
+            e.Graphics.DrawString("======================================", _smallFont, Brushes.Black, _centerMargin, line, _center)
             _phase2Step = 7
         End If
 
@@ -588,34 +588,34 @@ Public Class RacunPrintDoc
     End Function
 
     ''' <summary>
-    ''' line is passed ByVal, so the caller's position does not move. Rows are spaced by _f2 height
-    ''' although their text uses _f1.
+    ''' line is passed ByVal, so the caller's position does not move. Rows are spaced by _largeFont height
+    ''' although their text uses _smallFont.
     ''' </summary>
     Private Sub DrawClientBlock(e As PrintPageEventArgs, line As Integer)
-        line += _f2.Height + 2
-        e.Graphics.DrawString("===ПОДАЦИ КЛИЈЕНТА===", _f2, Brushes.Black, _centerMargin, line, _center)
-        line += _f2.Height + 2
-        e.Graphics.DrawString("Назив: " & _client.Naziv, _f1, Brushes.Black, _centerMargin, line, _center)
-        line += _f2.Height + 2
+        line += _largeFont.Height + 2
+        e.Graphics.DrawString("===ПОДАЦИ КЛИЈЕНТА===", _largeFont, Brushes.Black, _centerMargin, line, _center)
+        line += _largeFont.Height + 2
+        e.Graphics.DrawString("Назив: " & _client.Naziv, _smallFont, Brushes.Black, _centerMargin, line, _center)
+        line += _largeFont.Height + 2
 
         If Not String.IsNullOrWhiteSpace(_client.Adresa) Then
-            e.Graphics.DrawString("Адреса: " & _client.Adresa, _f1, Brushes.Black, _centerMargin, line, _center)
-            line += _f2.Height + 2
+            e.Graphics.DrawString("Адреса: " & _client.Adresa, _smallFont, Brushes.Black, _centerMargin, line, _center)
+            line += _largeFont.Height + 2
         End If
 
         If Not String.IsNullOrWhiteSpace(_client.Pib) Then
-            e.Graphics.DrawString("ПИБ/ЈМБГ: " & _client.Pib, _f1, Brushes.Black, _centerMargin, line, _center)
-            line += _f2.Height + 2
+            e.Graphics.DrawString("ПИБ/ЈМБГ: " & _client.Pib, _smallFont, Brushes.Black, _centerMargin, line, _center)
+            line += _largeFont.Height + 2
         End If
 
         If Not String.IsNullOrWhiteSpace(_client.Mbr) Then
-            e.Graphics.DrawString("Матични број (МБР): " & _client.Mbr, _f1, Brushes.Black, _centerMargin, line, _center)
+            e.Graphics.DrawString("Матични број (МБР): " & _client.Mbr, _smallFont, Brushes.Black, _centerMargin, line, _center)
         End If
     End Sub
 
     ''' <summary>
     ''' Splits text into fixed 39-character chunks with no regard for word boundaries. An
-    ''' 85-character name prints as 39, 39 and 7 characters and returns line + 3 × _fh. Null or
+    ''' 85-character name prints as 39, 39 and 7 characters and returns line + 3 × _lineHeight. Null or
     ''' empty text returns line unchanged.
     ''' </summary>
     Private Function DrawWrappedCentered(e As PrintPageEventArgs, text As String, line As Integer) As Integer
@@ -623,8 +623,8 @@ Public Class RacunPrintDoc
 
         For j As Integer = 0 To text.Length - 1 Step 39
             Dim part = text.Substring(j, Math.Min(39, text.Length - j))
-            e.Graphics.DrawString(part, _f1, Brushes.Black, _centerMargin, line, _center)
-            line += _fh
+            e.Graphics.DrawString(part, _smallFont, Brushes.Black, _centerMargin, line, _center)
+            line += _lineHeight
         Next
         Return line
     End Function

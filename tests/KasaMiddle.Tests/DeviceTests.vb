@@ -49,9 +49,9 @@ Public Class DeviceTests
         ' is printed on the next page.
         reply.invoiceCounterExtension = "ПП"
         reply.taxItems.RemoveAt(1)
-        Dim fh = New Font("Arial", 10).Height
+        Dim lineHeight = New Font("Arial", 10).Height
         Dim doc As New RacunPrintDoc(JsonConvert.DeserializeObject(Of RacunModel)(CStr(ds.Racuni.Rows(0)("SEND"))), reply, New Bitmap(1, 1))
-        doc.DefaultPageSettings.PaperSize = New Printing.PaperSize("Roll", 280, 10 + fh * 6 + fh \ 2)
+        doc.DefaultPageSettings.PaperSize = New Printing.PaperSize("Roll", 280, 10 + lineHeight * 6 + lineHeight \ 2)
         doc.DefaultPageSettings.Margins = New Printing.Margins(0, 0, 0, 0)
         Threading.Thread.Sleep(1000)
         Dim shortPagesAfter = Date.Now

@@ -305,20 +305,20 @@ Public Class IzvestajChoice
         Promet = IzlUkup - StornUkup
         PrometPDV = IzlPDV - StornPDV
 
-        Dim SortedIzlist = SortRacIzv(IzlazList)
-        Dim SortedStorno = SortRacIzv(StornoList)
-        Dim SortedUplatas = SortRacIzvPays(UplataTips)
-        Dim SortedRefunds = SortRacIzvPays(RefundTips)
+        Dim MergedIzlist = MergeRacIzv(IzlazList)
+        Dim MergedStorno = MergeRacIzv(StornoList)
+        Dim MergedUplatas = MergeRacIzvPays(UplataTips)
+        Dim MergedRefunds = MergeRacIzvPays(RefundTips)
 
         ' Sale payments can exceed the sales total when the customer hands over more than the
         ' bill. The difference is then taken off every merged entry named "Gotovina". For example,
         ' with IzlUkup 950 and UplataTotal 1000, the cash entry drops by 50. This must run after
-        ' SortRacIzvPays and before PazarAmount, because Pazar is read from these adjusted
+        ' MergeRacIzvPays and before PazarAmount, because Pazar is read from these adjusted
         ' entries.
         If IzlUkup < UplataTotal Then
             'treba oduzeti klincine
-            If SortedUplatas.Count > 0 Then
-                For Each itm In SortedUplatas
+            If MergedUplatas.Count > 0 Then
+                For Each itm In MergedUplatas
                     ' The match is on the display name from WichPay, not on IdPay. Renaming
                     ' "Gotovina" there would stop this adjustment.
                     If itm.NazivPay = "Gotovina" Then
@@ -330,12 +330,12 @@ Public Class IzvestajChoice
 
         ' The result is rounded to 2 decimals with midpoints away from zero, so 12.345 becomes
         ' 12.35.
-        Pazar = Math.Round(PazarAmount(SortedUplatas, SortedRefunds), 2, MidpointRounding.AwayFromZero)
+        Pazar = Math.Round(PazarAmount(MergedUplatas, MergedRefunds), 2, MidpointRounding.AwayFromZero)
 
         ' Unit value is computed on the merged totals. For example, Ukup 10.00 over Kolicina 3
         ' gives 3.33. The advance line has quantity 1, so its value is simply its total.
-        If SortedIzlist.Count > 0 Then
-            For Each rac In SortedIzlist
+        If MergedIzlist.Count > 0 Then
+            For Each rac In MergedIzlist
                 If rac.NazivArtikla = "Uplata Avansa" Then
                     rac.Vrednost = rac.Ukup
                     Continue For
@@ -345,8 +345,8 @@ Public Class IzvestajChoice
             Next
         End If
 
-        If SortedStorno.Count > 0 Then
-            For Each rac In SortedStorno
+        If MergedStorno.Count > 0 Then
+            For Each rac In MergedStorno
                 ' These names must match the literals assigned in the refund branch, or the line
                 ' is treated as an item and divided by its quantity.
                 If rac.NazivArtikla = "Refundacija uplaćenih predračuna" Or rac.NazivArtikla = "Refundacija avansa" Then
@@ -359,10 +359,10 @@ Public Class IzvestajChoice
         End If
 
         Dim IzvRep As New IzvestajReport
-        IzvRep.IzlazList = SortedIzlist
-        IzvRep.StornoList = SortedStorno
-        IzvRep.UplataTips = SortedUplatas
-        IzvRep.RefundTips = SortedRefunds
+        IzvRep.IzlazList = MergedIzlist
+        IzvRep.StornoList = MergedStorno
+        IzvRep.UplataTips = MergedUplatas
+        IzvRep.RefundTips = MergedRefunds
         IzvRep.IzlUkup = IzlUkup
         IzvRep.IzlPDV = IzlPDV
         IzvRep.StornUkup = StornUkup
@@ -380,12 +380,11 @@ Public Class IzvestajChoice
     End Sub
 
     ''' <summary>
-    ''' This merges entries rather than sorting them. The first entry with a given NazivArtikla
-    ''' keeps its place, and later entries with the same name add their Kolicina and Ukup to it.
+    ''' The first entry with a given NazivArtikla keeps its place, and later entries with the same name add their Kolicina and Ukup to it.
     ''' </summary>
-    Private Function SortRacIzv(Unsorted As List(Of RacIzvModel)) As List(Of RacIzvModel)
+    Private Function MergeRacIzv(Unmerged As List(Of RacIzvModel)) As List(Of RacIzvModel)
         Dim retList As New List(Of RacIzvModel)
-        For Each rac In Unsorted
+        For Each rac In Unmerged
             If retList.Count > 0 Then
                 Dim dospio As Boolean = False
                 Dim FoundAt As Integer = -1
@@ -414,9 +413,9 @@ Public Class IzvestajChoice
     ''' <summary>
     ''' Merges payments by IdPay, keeping first-seen order and summing UkupPay.
     ''' </summary>
-    Private Function SortRacIzvPays(Unsorted As List(Of RacIzvPayModel)) As List(Of RacIzvPayModel)
+    Private Function MergeRacIzvPays(Unmerged As List(Of RacIzvPayModel)) As List(Of RacIzvPayModel)
         Dim retList As New List(Of RacIzvPayModel)
-        For Each pay In Unsorted
+        For Each pay In Unmerged
             If retList.Count > 0 Then
                 Dim dospio As Boolean = False
                 Dim FoundAt As Integer = -1

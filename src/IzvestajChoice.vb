@@ -293,18 +293,18 @@ Public Class IzvestajChoice
 
         Promet = IzlUkup - StornoUkup
         PrometPDV = PDVUplat - PDVRefund
-        Dim StrIzlsort As List(Of RacIzvModel) = SortRacIzv(IzlList)
-        Dim StrStorsort As List(Of RacIzvModel) = SortRacIzv(StornoList)
-        Dim UplSort As List(Of RacIzvPayModel) = SortRacIzvPays(UplataTips)
-        Dim RefSort As List(Of RacIzvPayModel) = SortRacIzvPays(RefundTips)
+        Dim IzlMerged As List(Of RacIzvModel) = MergeRacIzv(IzlList)
+        Dim StornoMerged As List(Of RacIzvModel) = MergeRacIzv(StornoList)
+        Dim UplMerged As List(Of RacIzvPayModel) = MergeRacIzvPays(UplataTips)
+        Dim RefMerged As List(Of RacIzvPayModel) = MergeRacIzvPays(RefundTips)
 
         ' When payments exceed the sales total, the surplus is taken off the cash row. For
         ' example, sales of 950 paid with 1000 in cash leave a cash row of 950. Every row named
         ' "Gotovina" gets the full surplus subtracted, including rows for unknown payment ids,
         ' since WichPay names those "Gotovina" too.
         If IzlUkup < UplataTotal Then
-            If UplSort.Count > 0 Then
-                For Each UpTip As RacIzvPayModel In UplSort
+            If UplMerged.Count > 0 Then
+                For Each UpTip As RacIzvPayModel In UplMerged
                     If UpTip.NazivPay = "Gotovina" Then
                         UpTip.UkupPay = UpTip.UkupPay - (UplataTotal - IzlUkup)
                     End If
@@ -313,10 +313,10 @@ Public Class IzvestajChoice
         End If
 
         ' This must run after the correction above, so takings use the corrected cash row.
-        Pazar = Math.Round(PazarAmount(UplSort, RefSort), 2, MidpointRounding.AwayFromZero)
+        Pazar = Math.Round(PazarAmount(UplMerged, RefMerged), 2, MidpointRounding.AwayFromZero)
 
-        If StrIzlsort.Count > 0 Then
-            For Each Izl As RacIzvModel In StrIzlsort
+        If IzlMerged.Count > 0 Then
+            For Each Izl As RacIzvModel In IzlMerged
                 ' Merged advance lines carry the count of advances as their quantity. Their unit
                 ' value is therefore set to the summed amount instead of being divided.
                 If Izl.NazivArtikla = "Uplata Avansa" Then
@@ -328,8 +328,8 @@ Public Class IzvestajChoice
                 End If
             Next
         End If
-        If StrStorsort.Count > 0 Then
-            For Each Storn As RacIzvModel In StrStorsort
+        If StornoMerged.Count > 0 Then
+            For Each Storn As RacIzvModel In StornoMerged
                 If Storn.NazivArtikla = "Refundacija uplaćenih predračuna" Or Storn.NazivArtikla = "Refundacija avansa" Then
                     Storn.Vrednost = Storn.Ukup
                 Else
@@ -340,10 +340,10 @@ Public Class IzvestajChoice
         End If
 
         Dim IzvestajReport As New IzvestajReport
-        IzvestajReport.IzlazList = StrIzlsort
-        IzvestajReport.StornoList = StrStorsort
-        IzvestajReport.UplataTips = UplSort
-        IzvestajReport.RefundTips = RefSort
+        IzvestajReport.IzlazList = IzlMerged
+        IzvestajReport.StornoList = StornoMerged
+        IzvestajReport.UplataTips = UplMerged
+        IzvestajReport.RefundTips = RefMerged
         IzvestajReport.IzlUkup = IzlUkup
         IzvestajReport.IzlPDV = PDVUplat
         IzvestajReport.StornUkup = StornoUkup
@@ -361,20 +361,19 @@ Public Class IzvestajChoice
     End Sub
 
     ''' <summary>
-    ''' This does not reorder anything. Lines with the same article name are merged into the first
-    ''' one seen, adding quantity and total, and first-seen order is kept. The first instance is
-    ''' changed in place and keeps its Sifra, so items with different GTINs but equal names become
-    ''' one line.
+    ''' Lines with the same article name are merged into the first one seen, adding quantity and
+    ''' total, and first-seen order is kept. The first instance is changed in place and keeps its
+    ''' Sifra, so items with different GTINs but equal names become one line.
     ''' </summary>
-    Private Function SortRacIzv(Unsorted As List(Of RacIzvModel)) As List(Of RacIzvModel)
-        Dim Sorted As List(Of RacIzvModel) = New List(Of RacIzvModel)
-        For Each Un As RacIzvModel In Unsorted
-            If Sorted.Count > 0 Then
+    Private Function MergeRacIzv(Unmerged As List(Of RacIzvModel)) As List(Of RacIzvModel)
+        Dim Merged As List(Of RacIzvModel) = New List(Of RacIzvModel)
+        For Each Un As RacIzvModel In Unmerged
+            If Merged.Count > 0 Then
 
                 Dim Found As Boolean = False
                 Dim Pos As Integer = -1
-                For I = 0 To Sorted.Count - 1
-                    If Sorted(I).NazivArtikla = Un.NazivArtikla Then
+                For I = 0 To Merged.Count - 1
+                    If Merged(I).NazivArtikla = Un.NazivArtikla Then
                         Found = True
                         Pos = I
                         Exit For
@@ -383,31 +382,31 @@ Public Class IzvestajChoice
 
                 If Found Then
                     'vec smo ubacili ovaj artikl i potrebno je da mu uvecamo kolicinu i ukupan iznos
-                    Sorted(Pos).Kolicina += Un.Kolicina
-                    Sorted(Pos).Ukup += Un.Ukup
+                    Merged(Pos).Kolicina += Un.Kolicina
+                    Merged(Pos).Ukup += Un.Ukup
                 Else
-                    Sorted.Add(Un)
+                    Merged.Add(Un)
                 End If
 
             Else
-                Sorted.Add(Un)
+                Merged.Add(Un)
             End If
         Next
-        Return Sorted
+        Return Merged
     End Function
     ''' <summary>
     ''' Payment rows are merged by IdPay into the first one seen, adding amounts. First-seen order
     ''' is kept, and so is the first row's name.
     ''' </summary>
-    Private Function SortRacIzvPays(Unsorted As List(Of RacIzvPayModel)) As List(Of RacIzvPayModel)
-        Dim Sorted As List(Of RacIzvPayModel) = New List(Of RacIzvPayModel)
-        For Each Un As RacIzvPayModel In Unsorted
-            If Sorted.Count > 0 Then
+    Private Function MergeRacIzvPays(Unmerged As List(Of RacIzvPayModel)) As List(Of RacIzvPayModel)
+        Dim Merged As List(Of RacIzvPayModel) = New List(Of RacIzvPayModel)
+        For Each Un As RacIzvPayModel In Unmerged
+            If Merged.Count > 0 Then
 
                 Dim Found As Boolean = False
                 Dim Pos As Integer = -1
-                For I = 0 To Sorted.Count - 1
-                    If Sorted(I).IdPay = Un.IdPay Then
+                For I = 0 To Merged.Count - 1
+                    If Merged(I).IdPay = Un.IdPay Then
                         Found = True
                         Pos = I
                         Exit For
@@ -416,17 +415,17 @@ Public Class IzvestajChoice
 
                 If Found Then
                     'vec smo ubacili ovaj tip placanja i potrebno je da mu uvecamo ukupan iznos
-                    Sorted(Pos).UkupPay += Un.UkupPay
+                    Merged(Pos).UkupPay += Un.UkupPay
 
                 Else
-                    Sorted.Add(Un)
+                    Merged.Add(Un)
                 End If
 
             Else
-                Sorted.Add(Un)
+                Merged.Add(Un)
             End If
         Next
-        Return Sorted
+        Return Merged
     End Function
     ''' <summary>
     ''' Takings count cash only: cash payments minus cash refunds, floored at zero. For example,
@@ -469,8 +468,8 @@ Public Class IzvestajChoice
 
         Dim SQL As SQLControl = New SQLControl
         ' The date literals are written month first in #...# form, whatever the machine's culture.
-        ' BETWEEN includes both ends, so with the bounds the callers build, a receipt stamped
-        ' exactly 00:00:00 falls outside the range.
+        ' BETWEEN includes both ends, so a receipt stamped exactly 00:00:00 or 23:59:59 is in the
+        ' range.
         Dim Query As String = "SELECT * FROM Racuni WHERE DATUM BETWEEN #"
         Query = Query & OdDate.Month & "/" & OdDate.Day & "/" & OdDate.Year & " " & OdDate.Hour & ":" & OdDate.Minute & ":" & OdDate.Second & "#" &
             " AND #" & DoDate.Month & "/" & DoDate.Day & "/" & DoDate.Year & " " & DoDate.Hour & ":" & DoDate.Minute & ":" & DoDate.Second & "#;"

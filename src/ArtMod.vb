@@ -83,26 +83,26 @@ Public Class ArtMod
         BtnClose.FlatAppearance.MouseOverBackColor = AppSettings.ButtonMouseOverBackColor
     End Sub
     Private Sub TxtNaziv_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtNaziv.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             TxtBarkod.Focus()
         End If
     End Sub
     Private Sub TxtBarkod_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtBarkod.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             TxtJcene.Focus()
         End If
     End Sub
     Private Sub TxtJcene_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtJcene.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             TxtQuantity.Focus()
         End If
-        ' Only digits, '.', ',' and backspace (8) get through. Enter has already moved focus above
+        ' Only digits, '.', ',' and backspace get through. Enter has already moved focus above
         ' and is then swallowed here too.
         Dim reg As New Regex("[0-9.,]")
         If e.KeyChar = "." Or e.KeyChar = "," Then
             e.KeyChar = CChar(separator)
         End If
-        If Asc(e.KeyChar) <> 8 Then
+        If Asc(e.KeyChar) <> Keys.Back Then
             If reg.Matches(e.KeyChar.ToString).Count <> 1 Then
                 e.Handled = True
             End If
@@ -254,7 +254,7 @@ Public Class ArtMod
         If e.KeyChar = "." Or e.KeyChar = "," Then
             e.KeyChar = CChar(separator)
         End If
-        If Asc(e.KeyChar) <> 8 Then
+        If Asc(e.KeyChar) <> Keys.Back Then
             If reg.Matches(e.KeyChar.ToString).Count <> 1 Then
                 e.Handled = True
             End If

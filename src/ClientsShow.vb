@@ -191,9 +191,8 @@ Public Class ClientsShow
 
         Dim re1 As New Regex("[0-9]")
 
-        ' Character code 8 is Backspace. It is let through so the digit-only boxes can still be
-        ' edited.
-        If Not (Asc(e.KeyChar) = 8) Then
+        ' Backspace is let through so the digit-only boxes can still be edited.
+        If Not (Asc(e.KeyChar) = Keys.Back) Then
             ' Any typed character that is not a single digit 0 to 9 is rejected.
             If re1.Matches(e.KeyChar.ToString).Count <> 1 Then
                 e.Handled = True
@@ -206,7 +205,7 @@ Public Class ClientsShow
 
         Dim re1 As New Regex("[0-9]")
 
-        If Not (Asc(e.KeyChar) = 8) Then
+        If Not (Asc(e.KeyChar) = Keys.Back) Then
             If re1.Matches(e.KeyChar.ToString).Count <> 1 Then
                 e.Handled = True
             End If

@@ -497,11 +497,11 @@ Partial Public Class ManualniRacun
             Req.buyerCostCenterId = parts(0) & ": " & TxtKupacDoc.Text
         End If
 
-        If RBPromet.Checked Then Req.invoiceType = 0
-        If RBPred.Checked Then Req.invoiceType = 1
-        If RBKopija.Checked Then Req.invoiceType = 2
-        If RBObuka.Checked Then Req.invoiceType = 3
-        If RBAvans.Checked Then Req.invoiceType = 4
+        If RBPromet.Checked Then Req.invoiceType = InvoiceType.Normal
+        If RBPred.Checked Then Req.invoiceType = InvoiceType.ProForma
+        If RBKopija.Checked Then Req.invoiceType = InvoiceType.Copy
+        If RBObuka.Checked Then Req.invoiceType = InvoiceType.Training
+        If RBAvans.Checked Then Req.invoiceType = InvoiceType.Advance
 
         ' Without registration the invoice type is always 3, the same code as RBObuka, whatever
         ' was chosen above.
@@ -509,8 +509,8 @@ Partial Public Class ManualniRacun
             Req.invoiceType = 3
         End If
 
-        If RBProdaja.Checked Then Req.transactionType = 0
-        If RBRefund.Checked Then Req.transactionType = 1
+        If RBProdaja.Checked Then Req.transactionType = TransactionType.Sale
+        If RBRefund.Checked Then Req.transactionType = TransactionType.Refund
 
         If TxtRefDocBr.Text = "" Then
         Else

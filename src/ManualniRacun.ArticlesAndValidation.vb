@@ -20,7 +20,7 @@ Partial Public Class ManualniRacun
             e.KeyChar = separator
         End If
 
-        If Asc(e.KeyChar) = 8 Then
+        If Asc(e.KeyChar) = Keys.Back Then
             Exit Sub
         End If
 
@@ -40,7 +40,7 @@ Partial Public Class ManualniRacun
             e.KeyChar = separator
         End If
 
-        If Asc(e.KeyChar) = 8 Then
+        If Asc(e.KeyChar) = Keys.Back Then
             Exit Sub
         End If
 
@@ -60,7 +60,7 @@ Partial Public Class ManualniRacun
             e.KeyChar = separator
         End If
 
-        If Asc(e.KeyChar) = 8 Then
+        If Asc(e.KeyChar) = Keys.Back Then
             Exit Sub
         End If
 
@@ -80,7 +80,7 @@ Partial Public Class ManualniRacun
             e.KeyChar = separator
         End If
 
-        If Asc(e.KeyChar) = 8 Then
+        If Asc(e.KeyChar) = Keys.Back Then
             Exit Sub
         End If
 

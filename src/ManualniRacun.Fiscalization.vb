@@ -48,18 +48,18 @@ Partial Public Class ManualniRacun
             Req.buyerCostCenterId = arrDocId(0) & ": " & TxtKupacDoc.Text
         End If
 
-        If RBPromet.Checked = True Then Req.invoiceType = 0
-        If RBPred.Checked = True Then Req.invoiceType = 1
-        If RBKopija.Checked = True Then Req.invoiceType = 2
-        If RBObuka.Checked = True Then Req.invoiceType = 3
-        If RBAvans.Checked = True Then Req.invoiceType = 4
+        If RBPromet.Checked = True Then Req.invoiceType = InvoiceType.Normal
+        If RBPred.Checked = True Then Req.invoiceType = InvoiceType.ProForma
+        If RBKopija.Checked = True Then Req.invoiceType = InvoiceType.Copy
+        If RBObuka.Checked = True Then Req.invoiceType = InvoiceType.Training
+        If RBAvans.Checked = True Then Req.invoiceType = InvoiceType.Advance
         ' This override must stay after the radio-button checks: an unregistered program always
         ' sends invoice type 3, whatever button is selected.
         If AppSettings.IsProgramRegistered = False Then Req.invoiceType = 3
 
 
-        If RBProdaja.Checked = True Then Req.transactionType = 0
-        If RBRefund.Checked = True Then Req.transactionType = 1
+        If RBProdaja.Checked = True Then Req.transactionType = TransactionType.Sale
+        If RBRefund.Checked = True Then Req.transactionType = TransactionType.Refund
 
         'Ref broj i datum
         If TxtRefDocBr.Text = "" Then

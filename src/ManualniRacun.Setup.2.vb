@@ -210,16 +210,16 @@ Partial Public Class ManualniRacun
     ''' </summary>
     Private Sub TxtBrRac_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtBrRac.KeyPress
         ' Enter moves focus and then falls through to the digit filter below. That filter rejects
-        ' character 13, so the Enter key itself never reaches this text box.
-        If Asc(e.KeyChar) = 13 Then
+        ' Enter, so the Enter key itself never reaches this text box.
+        If Asc(e.KeyChar) = Keys.Enter Then
             TxtNazivRadnika.Focus()
         End If
         'sprecavanje unosa karaktera
         ' ensure that numeric characters entered in a text box
         Dim regexItem As New Regex("[0-9]")
-        ' Character 8 is Backspace and is let through so typed digits can still be erased. Any
+        ' Backspace is let through so typed digits can still be erased. Any
         ' other character that is not a single ASCII digit is dropped.
-        If Asc(e.KeyChar) <> 8 Then
+        If Asc(e.KeyChar) <> Keys.Back Then
             ' Matching a one-character string yields a count of 1 only for 0-9, so digits from
             ' other scripts are rejected as well.
             If Not regexItem.Matches(e.KeyChar.ToString()).Count = 1 Then
@@ -232,7 +232,7 @@ Partial Public Class ManualniRacun
     ''' After the cashier name, Enter skips straight to the barcode field.
     ''' </summary>
     Private Sub TxtNazivRadnika_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtNazivRadnika.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             TxtBarkod.Focus()
         End If
     End Sub
@@ -241,13 +241,13 @@ Partial Public Class ManualniRacun
     ''' Till number accepts digits only; Enter moves on to the buyer ID.
     ''' </summary>
     Private Sub TxtBrKasa_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtBrKasa.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             TxtKupacId.Focus()
         End If
         'sprecavanje unosa karaktera
         ' ensure that numeric characters entered in a text box
         Dim regexItem As New Regex("[0-9]")
-        If Asc(e.KeyChar) <> 8 Then
+        If Asc(e.KeyChar) <> Keys.Back Then
             If Not regexItem.Matches(e.KeyChar.ToString()).Count = 1 Then
                 e.Handled = True
             End If
@@ -258,19 +258,19 @@ Partial Public Class ManualniRacun
     ''' The buyer fields chain by Enter: ID, document, reference number, then reference date.
     ''' </summary>
     Private Sub TxtKupacId_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtKupacId.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             TxtKupacDoc.Focus()
         End If
     End Sub
 
     Private Sub TxtKupacDoc_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtKupacDoc.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             TxtRefDocBr.Focus()
         End If
     End Sub
 
     Private Sub TxtRefDocBr_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtRefDocBr.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             DateTimePickerRefDocDt.Focus()
         End If
     End Sub
@@ -279,7 +279,7 @@ Partial Public Class ManualniRacun
     ''' From the reference date, Enter goes to the barcode field to start entering articles.
     ''' </summary>
     Private Sub DateTimePickerRefDocDt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             TxtBarkod.Focus()
         End If
     End Sub
@@ -288,7 +288,7 @@ Partial Public Class ManualniRacun
     ''' Enter with a barcode looks the article up and adds it in one step.
     ''' </summary>
     Private Sub TxtBarkod_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtBarkod.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             ' With an empty barcode, Enter does nothing and focus stays here.
             If TxtBarkod.Text <> "" Then
                 Try
@@ -304,7 +304,7 @@ Partial Public Class ManualniRacun
     End Sub
 
     Private Sub TxtNaziv_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtNaziv.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             TxtJcena.Focus()
         End If
     End Sub
@@ -313,7 +313,7 @@ Partial Public Class ManualniRacun
     ''' Unit price accepts digits and the decimal separator; Enter moves on to quantity.
     ''' </summary>
     Private Sub TxtJcena_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtJcena.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             Txtkol.Focus()
         End If
         Dim regexItem As New Regex("[0-9.,]")
@@ -323,7 +323,7 @@ Partial Public Class ManualniRacun
         If e.KeyChar = "." Or e.KeyChar = "," Then
             e.KeyChar = separator
         End If
-        If Asc(e.KeyChar) <> 8 Then
+        If Asc(e.KeyChar) <> Keys.Back Then
             If Not regexItem.Matches(e.KeyChar.ToString()).Count = 1 Then
                 e.Handled = True
             End If
@@ -334,7 +334,7 @@ Partial Public Class ManualniRacun
     ''' Quantity uses the same digit and separator rule as the unit price.
     ''' </summary>
     Private Sub Txtkol_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txtkol.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             ' With no article name yet, Enter returns to the barcode field instead of moving to
             ' the add button.
             If TxtNaziv.Text = "" Then
@@ -347,7 +347,7 @@ Partial Public Class ManualniRacun
         If e.KeyChar = "." Or e.KeyChar = "," Then
             e.KeyChar = separator
         End If
-        If Asc(e.KeyChar) <> 8 Then
+        If Asc(e.KeyChar) <> Keys.Back Then
             If Not regexItem.Matches(e.KeyChar.ToString()).Count = 1 Then
                 e.Handled = True
             End If
@@ -362,14 +362,14 @@ Partial Public Class ManualniRacun
     ''' fiscalize button.
     ''' </summary>
     Private Sub TxtVirman_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             BtnNaplati.Focus()
         End If
         Dim regexItem As New Regex("[0-9.,]")
         If e.KeyChar = "." Or e.KeyChar = "," Then
             e.KeyChar = separator
         End If
-        If Asc(e.KeyChar) <> 8 Then
+        If Asc(e.KeyChar) <> Keys.Back Then
             If Not regexItem.Matches(e.KeyChar.ToString()).Count = 1 Then
                 e.Handled = True
             End If
@@ -377,14 +377,14 @@ Partial Public Class ManualniRacun
     End Sub
 
     Private Sub TxtVoucer_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             BtnNaplati.Focus()
         End If
         Dim regexItem As New Regex("[0-9.,]")
         If e.KeyChar = "." Or e.KeyChar = "," Then
             e.KeyChar = separator
         End If
-        If Asc(e.KeyChar) <> 8 Then
+        If Asc(e.KeyChar) <> Keys.Back Then
             If Not regexItem.Matches(e.KeyChar.ToString()).Count = 1 Then
                 e.Handled = True
             End If
@@ -392,14 +392,14 @@ Partial Public Class ManualniRacun
     End Sub
 
     Private Sub TxtDrugi_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtDrugi.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             BtnNaplati.Focus()
         End If
         Dim regexItem As New Regex("[0-9.,]")
         If e.KeyChar = "." Or e.KeyChar = "," Then
             e.KeyChar = separator
         End If
-        If Asc(e.KeyChar) <> 8 Then
+        If Asc(e.KeyChar) <> Keys.Back Then
             If Not regexItem.Matches(e.KeyChar.ToString()).Count = 1 Then
                 e.Handled = True
             End If
@@ -407,14 +407,14 @@ Partial Public Class ManualniRacun
     End Sub
 
     Private Sub TxtKartica_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             BtnNaplati.Focus()
         End If
         Dim regexItem As New Regex("[0-9.,]")
         If e.KeyChar = "." Or e.KeyChar = "," Then
             e.KeyChar = separator
         End If
-        If Asc(e.KeyChar) <> 8 Then
+        If Asc(e.KeyChar) <> Keys.Back Then
             If Not regexItem.Matches(e.KeyChar.ToString()).Count = 1 Then
                 e.Handled = True
             End If
@@ -422,14 +422,14 @@ Partial Public Class ManualniRacun
     End Sub
 
     Private Sub TxtCek_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             BtnNaplati.Focus()
         End If
         Dim regexItem As New Regex("[0-9.,]")
         If e.KeyChar = "." Or e.KeyChar = "," Then
             e.KeyChar = separator
         End If
-        If Asc(e.KeyChar) <> 8 Then
+        If Asc(e.KeyChar) <> Keys.Back Then
             If Not regexItem.Matches(e.KeyChar.ToString()).Count = 1 Then
                 e.Handled = True
             End If
@@ -437,14 +437,14 @@ Partial Public Class ManualniRacun
     End Sub
 
     Private Sub TxtInstant_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             BtnNaplati.Focus()
         End If
         Dim regexItem As New Regex("[0-9.,]")
         If e.KeyChar = "." Or e.KeyChar = "," Then
             e.KeyChar = separator
         End If
-        If Asc(e.KeyChar) <> 8 Then
+        If Asc(e.KeyChar) <> Keys.Back Then
             If Not regexItem.Matches(e.KeyChar.ToString()).Count = 1 Then
                 e.Handled = True
             End If

@@ -328,7 +328,7 @@ Partial Public Class ManualniRacun
 
         ' Enter only moves focus. The filter below still marks it handled, since it is not a
         ' digit, so no Enter character reaches the box.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             TxtNazivRadnika.Focus()
         End If
         Dim regex As Regex
@@ -336,14 +336,14 @@ Partial Public Class ManualniRacun
         ' The empty branch lets Backspace through. Every other key is rejected unless it is a
         ' single digit. A one-character string matches the pattern at most once, so a count other
         ' than 1 means no digit.
-        If Asc(e.KeyChar) = 8 Then
+        If Asc(e.KeyChar) = Keys.Back Then
         ElseIf regex.Matches(e.KeyChar.ToString()).Count <> 1 Then
             e.Handled = True
         End If
     End Sub
 
     Private Sub TxtNazivRadnika_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtNazivRadnika.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             SetFocus()
         End If
     End Sub
@@ -352,12 +352,12 @@ Partial Public Class ManualniRacun
 
         ' Enter skips straight to the buyer ID field. As with TxtBrRac, the Enter key itself is
         ' then swallowed by the digit filter.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             TxtKupacId.Focus()
         End If
         Dim regex As Regex
         regex = New Regex("[0-9]")
-        If Asc(e.KeyChar) = 8 Then
+        If Asc(e.KeyChar) = Keys.Back Then
         ElseIf regex.Matches(e.KeyChar.ToString()).Count <> 1 Then
             e.Handled = True
         End If
@@ -365,32 +365,32 @@ Partial Public Class ManualniRacun
 
     Private Sub TxtKupacId_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtKupacId.KeyPress
 
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             TxtKupacDoc.Focus()
         End If
     End Sub
 
     Private Sub TxtKupacDoc_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtKupacDoc.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             TxtRefDocBr.Focus()
         End If
     End Sub
 
     Private Sub TxtRefDocBr_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtRefDocBr.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             DateTimePickerRefDocDt.Focus()
         End If
     End Sub
 
     Private Sub DateTimePickerRefDocDt_KeyPress(sender As Object, e As KeyPressEventArgs) Handles DateTimePickerRefDocDt.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             SetFocus()
         End If
     End Sub
 
     Private Sub TxtBarkod_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtBarkod.KeyPress
 
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             ' Enter on an empty barcode does nothing.
             If TxtBarkod.Text <> "" Then
                 Try
@@ -409,7 +409,7 @@ Partial Public Class ManualniRacun
 
     Private Sub TxtNaziv_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtNaziv.KeyPress
 
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             TxtJcena.Focus()
         End If
 
@@ -417,7 +417,7 @@ Partial Public Class ManualniRacun
 
     Private Sub TxtJcena_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtJcena.KeyPress
 
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             Txtkol.Focus()
         End If
         Dim regex As Regex
@@ -426,7 +426,7 @@ Partial Public Class ManualniRacun
         ' example, with separator "," a "." becomes ",", which the pattern accepts. Letters and
         ' other symbols are rejected; Backspace is allowed.
         If CStr(e.KeyChar) = "." Or CStr(e.KeyChar) = "," Then e.KeyChar = CChar(separator)
-        If Asc(e.KeyChar) = 8 Then
+        If Asc(e.KeyChar) = Keys.Back Then
         ElseIf regex.Matches(e.KeyChar.ToString()).Count <> 1 Then
             e.Handled = True
         End If
@@ -434,7 +434,7 @@ Partial Public Class ManualniRacun
 
     Private Sub Txtkol_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Txtkol.KeyPress
 
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             ' Without an article name there is nothing to add, so focus returns to the start
             ' field. Otherwise Enter moves to the add button.
             If TxtNaziv.Text = "" Then
@@ -449,7 +449,7 @@ Partial Public Class ManualniRacun
         ' Same mapping as TxtJcena, so quantities such as 1.5 are entered with the current
         ' separator.
         If CStr(e.KeyChar) = "." Or CStr(e.KeyChar) = "," Then e.KeyChar = CChar(separator)
-        If Asc(e.KeyChar) = 8 Then
+        If Asc(e.KeyChar) = Keys.Back Then
         ElseIf regex.Matches(e.KeyChar.ToString()).Count <> 1 Then
             e.Handled = True
         End If
@@ -457,7 +457,7 @@ Partial Public Class ManualniRacun
 
     Private Sub TxtGotovina_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtGotovina.KeyPress
 
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             ' From any payment amount field, Enter jumps to the fiscalize button rather than the
             ' next field.
             BtnNaplati.Focus()
@@ -466,7 +466,7 @@ Partial Public Class ManualniRacun
         regex = New Regex("[0-9.,]")
         ' Payment amounts use the same digit-and-separator filter as price and quantity.
         If CStr(e.KeyChar) = "." Or CStr(e.KeyChar) = "," Then e.KeyChar = CChar(separator)
-        If Asc(e.KeyChar) = 8 Then
+        If Asc(e.KeyChar) = Keys.Back Then
         ElseIf regex.Matches(e.KeyChar.ToString()).Count <> 1 Then
             e.Handled = True
         End If
@@ -474,13 +474,13 @@ Partial Public Class ManualniRacun
 
     Private Sub TxtVirman_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtVirman.KeyPress
 
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             BtnNaplati.Focus()
         End If
         Dim regex As Regex
         regex = New Regex("[0-9.,]")
         If CStr(e.KeyChar) = "." Or CStr(e.KeyChar) = "," Then e.KeyChar = CChar(separator)
-        If Asc(e.KeyChar) = 8 Then
+        If Asc(e.KeyChar) = Keys.Back Then
         ElseIf regex.Matches(e.KeyChar.ToString()).Count <> 1 Then
             e.Handled = True
         End If
@@ -488,13 +488,13 @@ Partial Public Class ManualniRacun
 
     Private Sub TxtVoucer_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtVoucer.KeyPress
 
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             BtnNaplati.Focus()
         End If
         Dim regex As Regex
         regex = New Regex("[0-9.,]")
         If CStr(e.KeyChar) = "." Or CStr(e.KeyChar) = "," Then e.KeyChar = CChar(separator)
-        If Asc(e.KeyChar) = 8 Then
+        If Asc(e.KeyChar) = Keys.Back Then
         ElseIf regex.Matches(e.KeyChar.ToString()).Count <> 1 Then
             e.Handled = True
         End If

@@ -11,15 +11,15 @@ Public Class PinSend
 
     'Filtriranje ukucanih karaktera, dopušta se unos samo brojeva
     Private Sub TxtPin_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtPin.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             'Fokusira dugme OK kada je pritisnut Enter
             BtnOk.Focus()
         End If
 
         Dim r As Regex = New Regex("[0-9]")
-        ' Backspace (8) passes through. Any other key that is not a single digit is swallowed,
+        ' Backspace passes through. Any other key that is not a single digit is swallowed,
         ' including Enter.
-        If Asc(e.KeyChar) <> 8 Then
+        If Asc(e.KeyChar) <> Keys.Back Then
             ' char code for back space
             If r.Matches(e.KeyChar.ToString()).Count <> 1 Then
                 e.Handled = True

@@ -92,31 +92,31 @@ Public Class SifarAdd
     End Sub
     ' Preview Key Events
     Private Sub TxtBarkod_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtBarkod.KeyPress
-        If Asc(e.KeyChar) = 13 Then TxtNaziv.Focus()
+        If Asc(e.KeyChar) = Keys.Enter Then TxtNaziv.Focus()
     End Sub
     Private Sub TxtNaziv_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtNaziv.KeyPress
-        If Asc(e.KeyChar) = 13 Then TxtJmere.Focus()
+        If Asc(e.KeyChar) = Keys.Enter Then TxtJmere.Focus()
     End Sub
     Private Sub TxtJcene_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtJcene.KeyPress
-        If Asc(e.KeyChar) = 13 Then BtnLabAdd.Focus()
+        If Asc(e.KeyChar) = Keys.Enter Then BtnLabAdd.Focus()
         Dim re As New Regex("[0-9.,]")
         ' Either key gives the decimal separator, whatever the keyboard layout.
         If e.KeyChar = "." Or e.KeyChar = "," Then e.KeyChar = CChar(separator)
-        ' Backspace (8) must pass, or the price could not be edited. Every other key, Enter
+        ' Backspace must pass, or the price could not be edited. Every other key, Enter
         ' included, is dropped unless it is a digit or a separator.
-        If Asc(e.KeyChar) <> 8 Then
+        If Asc(e.KeyChar) <> Keys.Back Then
             If re.Matches(e.KeyChar.ToString).Count <> 1 Then e.Handled = True
         End If
 
     End Sub
     Private Sub TxtJmere_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtJmere.KeyPress
-        If Asc(e.KeyChar) = 13 Then TxtJcene.Focus()
+        If Asc(e.KeyChar) = Keys.Enter Then TxtJcene.Focus()
     End Sub
     Private Sub BtnClearLabs_Click(sender As Object, e As EventArgs) Handles BtnClearLabs.Click
         TxtLabels.Clear()
     End Sub
     Private Sub TxtOpis_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtOpis.KeyPress
-        If Asc(e.KeyChar) = 13 Then BtnSave.Focus()
+        If Asc(e.KeyChar) = Keys.Enter Then BtnSave.Focus()
     End Sub
     Private Sub BtnClose_Click(sender As Object, e As EventArgs) Handles BtnClose.Click
         Me.Close()

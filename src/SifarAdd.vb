@@ -124,13 +124,13 @@ Public Class SifarAdd
     End Sub
 
     Private Sub TxtBarkod_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtBarkod.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             TxtNaziv.Focus()
         End If
     End Sub
 
     Private Sub TxtNaziv_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtNaziv.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             TxtJmere.Focus()
         End If
     End Sub
@@ -139,14 +139,14 @@ Public Class SifarAdd
 
         ' Enter moves focus here, but it is not in the allowed set below, so the key itself is
         ' swallowed.
-        If Asc(e.KeyChar) = 13 Then BtnLabAdd.Focus()
+        If Asc(e.KeyChar) = Keys.Enter Then BtnLabAdd.Focus()
 
         Dim rgx As New Regex("[0-9.,]")
 
         If e.KeyChar = "." Or e.KeyChar = "," Then e.KeyChar = separator
 
-        ' Backspace (8) must pass, or the user could not delete digits.
-        If Asc(e.KeyChar) <> 8 Then
+        ' Backspace must pass, or the user could not delete digits.
+        If Asc(e.KeyChar) <> Keys.Back Then
             ' Only single digits and the separator get through. Pasted text does not raise
             ' KeyPress, so IsValid parses the text again before save.
             If rgx.Matches(e.KeyChar.ToString).Count <> 1 Then
@@ -156,7 +156,7 @@ Public Class SifarAdd
     End Sub
 
     Private Sub TxtJmere_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtJmere.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             TxtJcene.Focus()
         End If
     End Sub
@@ -166,7 +166,7 @@ Public Class SifarAdd
     End Sub
 
     Private Sub TxtOpis_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TxtOpis.KeyPress
-        If Asc(e.KeyChar) = 13 Then BtnSave.Focus()
+        If Asc(e.KeyChar) = Keys.Enter Then BtnSave.Focus()
     End Sub
 
     Private Sub BtnClose_Click(sender As Object, e As EventArgs) Handles BtnClose.Click

@@ -272,9 +272,9 @@ Public Class DataForm
         ' This keeps To no earlier than From. Value is moved first, and MinDate then stops To from
         ' being set below From.
         If ToDateTimePicker.Value < FromDateTimePicker.Value Then
-            ToDateTimePicker.Value() = FromDateTimePicker.Value()
+            ToDateTimePicker.Value = FromDateTimePicker.Value
         End If
-        ToDateTimePicker.MinDate() = FromDateTimePicker.Value()
+        ToDateTimePicker.MinDate = FromDateTimePicker.Value
         ShowBills()
 
     End Sub
@@ -282,9 +282,9 @@ Public Class DataForm
     Private Sub ToDateTimePicker_ValueChanged(sender As Object, e As EventArgs) Handles ToDateTimePicker.ValueChanged
         ' This mirrors the From handler. From can never pass To.
         If FromDateTimePicker.Value > ToDateTimePicker.Value Then
-            FromDateTimePicker.Value() = ToDateTimePicker.Value()
+            FromDateTimePicker.Value = ToDateTimePicker.Value
         End If
-        FromDateTimePicker.MaxDate() = ToDateTimePicker.Value()
+        FromDateTimePicker.MaxDate = ToDateTimePicker.Value
         ShowBills()
 
     End Sub

@@ -357,8 +357,6 @@ Partial Public Class ManualniRacun
             Exit Sub
         End If
 
-        Dim itm As DataGridViewRow = DataArtikla.SelectedRows(0)
-
         Using ArtMode As New ArtMod
             If DataArtikla.SelectedRows.Item(0).Cells(0).Value IsNot DBNull.Value Then
                 ArtMode.Barcode = CStr(DataArtikla.SelectedRows.Item(0).Cells(0).Value)
@@ -515,8 +513,7 @@ Partial Public Class ManualniRacun
 
         If DataArtikla.Rows.Count > 0 Then
             Dim Total As Double = 0
-            Dim rn As Integer = DataArtikla.Rows.Count - 1
-            For i As Integer = 0 To rn
+            For i As Integer = 0 To DataArtikla.Rows.Count - 1
                 Total += CDbl(DataArtikla.Rows.Item(i).Cells(5).Value)
             Next
             TxtUkupNapl.Text = Total.ToString("n")

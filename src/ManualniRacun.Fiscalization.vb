@@ -637,8 +637,7 @@ Partial Public Class ManualniRacun
 
             TxtUkupNapl.Text = frmData.InvoiceSum.ToString("F", CultureInfo.InvariantCulture).Replace(".", ",")
 
-            Dim ArrItems As New List(Of Item)
-            ArrItems = frmData.SentInvoice.items
+            Dim ArrItems As List(Of Item) = frmData.SentInvoice.items
 
             Dim CashBack As Double = 0
             Dim Gotovina As Double = 0

@@ -42,15 +42,15 @@ Partial Public Class ManualniRacun
         If RBRefund.Checked = True Or RBProdaja.Checked = True And (RBKopija.Checked = True Or CheckAvans.Checked = True) Then
 
             DateTimePickerRefDocDt.CustomFormat = "dd/MM/yyyy HH:mm:ss"
-            DateTimePickerRefDocDt.Enabled() = True
-            TxtRefDocBr.Enabled() = True
+            DateTimePickerRefDocDt.Enabled = True
+            TxtRefDocBr.Enabled = True
         Else
 
             ' With a custom date format, a single space shows no date while the reference fields
             ' are disabled.
             DateTimePickerRefDocDt.CustomFormat = " "
-            DateTimePickerRefDocDt.Enabled() = False
-            TxtRefDocBr.Enabled() = False
+            DateTimePickerRefDocDt.Enabled = False
+            TxtRefDocBr.Enabled = False
         End If
     End Sub
 #End Region

@@ -425,7 +425,7 @@ Partial Public Class ManualniRacun
         ' A typed "." or "," is replaced by the first character of separator before the check. For
         ' example, with separator "," a "." becomes ",", which the pattern accepts. Letters and
         ' other symbols are rejected; Backspace is allowed.
-        If CStr(e.KeyChar) = "." Or CStr(e.KeyChar) = "," Then e.KeyChar = CChar(separator)
+        If e.KeyChar = "." Or e.KeyChar = "," Then e.KeyChar = CChar(separator)
         If Asc(e.KeyChar) = Keys.Back Then
         ElseIf regex.Matches(e.KeyChar.ToString()).Count <> 1 Then
             e.Handled = True
@@ -448,7 +448,7 @@ Partial Public Class ManualniRacun
         regex = New Regex("[0-9.,]")
         ' Same mapping as TxtJcena, so quantities such as 1.5 are entered with the current
         ' separator.
-        If CStr(e.KeyChar) = "." Or CStr(e.KeyChar) = "," Then e.KeyChar = CChar(separator)
+        If e.KeyChar = "." Or e.KeyChar = "," Then e.KeyChar = CChar(separator)
         If Asc(e.KeyChar) = Keys.Back Then
         ElseIf regex.Matches(e.KeyChar.ToString()).Count <> 1 Then
             e.Handled = True
@@ -465,7 +465,7 @@ Partial Public Class ManualniRacun
         Dim regex As Regex
         regex = New Regex("[0-9.,]")
         ' Payment amounts use the same digit-and-separator filter as price and quantity.
-        If CStr(e.KeyChar) = "." Or CStr(e.KeyChar) = "," Then e.KeyChar = CChar(separator)
+        If e.KeyChar = "." Or e.KeyChar = "," Then e.KeyChar = CChar(separator)
         If Asc(e.KeyChar) = Keys.Back Then
         ElseIf regex.Matches(e.KeyChar.ToString()).Count <> 1 Then
             e.Handled = True
@@ -479,7 +479,7 @@ Partial Public Class ManualniRacun
         End If
         Dim regex As Regex
         regex = New Regex("[0-9.,]")
-        If CStr(e.KeyChar) = "." Or CStr(e.KeyChar) = "," Then e.KeyChar = CChar(separator)
+        If e.KeyChar = "." Or e.KeyChar = "," Then e.KeyChar = CChar(separator)
         If Asc(e.KeyChar) = Keys.Back Then
         ElseIf regex.Matches(e.KeyChar.ToString()).Count <> 1 Then
             e.Handled = True
@@ -493,7 +493,7 @@ Partial Public Class ManualniRacun
         End If
         Dim regex As Regex
         regex = New Regex("[0-9.,]")
-        If CStr(e.KeyChar) = "." Or CStr(e.KeyChar) = "," Then e.KeyChar = CChar(separator)
+        If e.KeyChar = "." Or e.KeyChar = "," Then e.KeyChar = CChar(separator)
         If Asc(e.KeyChar) = Keys.Back Then
         ElseIf regex.Matches(e.KeyChar.ToString()).Count <> 1 Then
             e.Handled = True

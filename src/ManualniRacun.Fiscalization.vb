@@ -551,7 +551,7 @@ Partial Public Class ManualniRacun
             ' look-alike letters typed in their place never match.
             Dim TransTypeRef As String = Strings.Right(frmData.InvoiceType, 1)
             Dim TipRac As String = Strings.Left(frmData.InvoiceType, 1)
-            Dim IsKpi As Boolean = False
+            Dim IsCopy As Boolean = False
 
             If RBObuka.Checked = True Then
                 If TipRac <> "О" Then
@@ -565,7 +565,7 @@ Partial Public Class ManualniRacun
             If RBKopija.Checked = True Then
                 If TransMessageBox.Show("Kao tip računa označili ste opciju 'Kopija'. " & Environment.NewLine & "Da li želite napraviti kopiju izabranog računa, ili je refundirati(stornirati)",
                                 "Kopija izabrana", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                    IsKpi = True
+                    IsCopy = True
                 End If
             End If
 
@@ -577,7 +577,7 @@ Partial Public Class ManualniRacun
 
             '**************************************************************************************************************
 
-            If IsKpi = False Then
+            If IsCopy = False Then
 
                 'REFUNDACIJA PROMETA
 
@@ -707,7 +707,7 @@ Partial Public Class ManualniRacun
             DataArtikla.ClearSelection()
 
             '***************************************************************************************************************************
-            If IsKpi = False Then
+            If IsCopy = False Then
                 TransMessageBox.Show("Račun pripremljen za refundaciju (storniranje)." & Environment.NewLine & Environment.NewLine &
                     "Molimo pregledajte pažljivo sve podatke pre refundacije. Ako je sve u redu, pritisnite dugme 'Fiskalizuj'.", "Storno", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else

@@ -380,7 +380,8 @@ Public Class IzvestajChoice
     End Sub
 
     ''' <summary>
-    ''' The first entry with a given NazivArtikla keeps its place, and later entries with the same name add their Kolicina and Ukup to it.
+    ''' The first entry with a given NazivArtikla keeps its place, and later entries with the same
+    ''' name add their Kolicina and Ukup to it.
     ''' </summary>
     Private Function MergeRacIzv(Unmerged As List(Of RacIzvModel)) As List(Of RacIzvModel)
         Dim retList As New List(Of RacIzvModel)

@@ -137,8 +137,8 @@ Public Class RacunPrintDoc
                     itemHeight = _lineHeight
                 Else
                     Dim measureRect = New RectangleF(_leftMargin, 0, itemWidth, 1000)
-                    ' Height of a wrapped row is the wrapped name's height plus one _lineHeight for the
-                    ' numbers line. The 1000 height is only an open-ended box for measuring.
+                    ' Height of a wrapped row is the wrapped name's height plus one _lineHeight for
+                    ' the numbers line. The 1000 height is only an open-ended box for measuring.
                     itemHeight = CInt(e.Graphics.MeasureString(itemText, _smallFont, measureRect.Size).Height) + _lineHeight
                 End If
 
@@ -588,8 +588,8 @@ Public Class RacunPrintDoc
     End Function
 
     ''' <summary>
-    ''' line is passed ByVal, so the caller's position does not move. Rows are spaced by _largeFont height
-    ''' although their text uses _smallFont.
+    ''' line is passed ByVal, so the caller's position does not move. Rows are spaced by _largeFont
+    ''' height although their text uses _smallFont.
     ''' </summary>
     Private Sub DrawClientBlock(e As PrintPageEventArgs, line As Integer)
         line += _largeFont.Height + 2
@@ -615,8 +615,8 @@ Public Class RacunPrintDoc
 
     ''' <summary>
     ''' Splits text into fixed 39-character chunks with no regard for word boundaries. An
-    ''' 85-character name prints as 39, 39 and 7 characters and returns line + 3 × _lineHeight. Null or
-    ''' empty text returns line unchanged.
+    ''' 85-character name prints as 39, 39 and 7 characters and returns line + 3 × _lineHeight. Null
+    ''' or empty text returns line unchanged.
     ''' </summary>
     Private Function DrawWrappedCentered(e As PrintPageEventArgs, text As String, line As Integer) As Integer
         If String.IsNullOrEmpty(text) Then Return line
